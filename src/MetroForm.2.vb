@@ -13,7 +13,7 @@ Partial Public Class MetroForm
     ''' Looks up the content id for the entered video and part and puts it in watchcidbox. If the
     ''' part box is empty, page 1 is requested.
     ''' </summary>
-    Private Sub 新BToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 新BToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 新BToolStripMenuItem.Click
         If avbox.Text = "" Then
             Me.Hide()
             ' MsgBox returns OK (1), which converts to True, so the form is always shown again
@@ -51,11 +51,11 @@ Partial Public Class MetroForm
         End If
     End Sub
 
-    Private Sub 无法搜索看专题和个人中心ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 无法搜索看专题和个人中心ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 无法搜索看专题和个人中心ToolStripMenuItem.Click
         Form2.Show()
     End Sub
 
-    Private Sub 下载视频音乐QwQToolStripMenuItem_Click_1(sender As Object, e As EventArgs)
+    Private Sub 下载视频音乐QwQToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles 下载视频音乐QwQToolStripMenuItem1.Click
         If avbox.Text = "" Then
             Me.Hide()
 
@@ -70,11 +70,11 @@ Partial Public Class MetroForm
         End If
     End Sub
 
-    Private Sub 关于ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 关于ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 关于ToolStripMenuItem.Click
         Form5.Show()
     End Sub
 
-    Private Sub 搜索ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 搜索ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 搜索ToolStripMenuItem.Click
         Form3.Show()
     End Sub
 
@@ -83,7 +83,7 @@ Partial Public Class MetroForm
     ''' title from a second API, then reads cid and page count from the loaded document. Finally it
     ''' either opens the player or explains the API error code.
     ''' </summary>
-    Private Sub WebBrowser2_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs)
+    Private Sub WebBrowser2_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs) Handles WebBrowser2.DocumentCompleted
         Dim cancel
         Dim vip
         Dim title
@@ -581,11 +581,11 @@ REITRY:
 
     End Sub
 
-    Private Sub 我要帮助开发者ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 我要帮助开发者ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 我要帮助开发者ToolStripMenuItem.Click
         Form2.Show()
     End Sub
 
-    Private Sub 我要反馈ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 我要反馈ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 我要反馈ToolStripMenuItem.Click
         Process.Start("http://shang.qq.com/wpa/qunwpa?idkey=YOUR_GROUP_IDKEY")
     End Sub
 

@@ -46,19 +46,19 @@ Partial Public Class MetroForm
     ''' MouseMove turns the text dark red and MouseLeave restores the pale yellow (255, 255, 128),
     ''' so change both together if the colour changes.
     ''' </summary>
-    Private Sub Button5_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.MouseLeave
         Button5.ForeColor = Color.FromArgb(255, 255, 128)
     End Sub
 
-    Private Sub Button5_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Button5_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button5.MouseMove
         Button5.ForeColor = Color.DarkRed
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Form2.Show()
     End Sub
 
-    Private Sub 弹出推送ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 弹出推送ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 弹出推送ToolStripMenuItem.Click
         Form9.Show()
     End Sub
 
@@ -67,7 +67,7 @@ Partial Public Class MetroForm
     ''' cleared. The controls shown here must match the list hidden in 关闭ToolStripMenuItem_Click, or
     ''' a panel stays on screen after debug mode is turned off.
     ''' </summary>
-    Private Sub 开启ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 开启ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 开启ToolStripMenuItem.Click
         开启ToolStripMenuItem.CheckState = CheckState.Indeterminate
         关闭ToolStripMenuItem.CheckState = CheckState.Unchecked
         WebBrowser2.Visible = True
@@ -95,7 +95,7 @@ Partial Public Class MetroForm
     ''' <summary>
     ''' This mirrors 开启ToolStripMenuItem_Click, so keep both control lists identical.
     ''' </summary>
-    Private Sub 关闭ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 关闭ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 关闭ToolStripMenuItem.Click
         关闭ToolStripMenuItem.CheckState = CheckState.Indeterminate
         开启ToolStripMenuItem.CheckState = CheckState.Unchecked
         WebBrowser2.Visible = False
@@ -120,10 +120,10 @@ Partial Public Class MetroForm
         弹出推送ToolStripMenuItem.Visible = False
         push.Visible = False
     End Sub
-    Private Sub 调试模式有什么用ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 调试模式有什么用ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 调试模式有什么用ToolStripMenuItem.Click
         MsgBox("调试模式用于开发者进行软件调试使用，普通用户建议在开发者指导下开启！" & vbCrLf & vbCrLf & vbCrLf & "功能1：若视频解析异常，可以开启调试模式截图发送至开发者进行综合分析。" & vbCrLf & vbCrLf & "功能2：供开发者进行分析使用，包括：" & vbCrLf & "ViewAPI原始信息预览" & vbCrLf & "ViewAPI客户端翻译信息预览" & vbCrLf & "浏览器模块状态查询" & vbCrLf & "CID获取（修改此项据说可以看里番~乱改会死机哦~）" & vbCrLf & "AID信息临时储存" & vbCrLf & "直播RoomID" & vbCrLf & "客户端当前版本、忽略推送版本以及服务器最新版本", , "帮助")
     End Sub
-    Private Sub AIDToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AIDToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AIDToolStripMenuItem.Click
         ' An empty AV box only shows help text. Any other text, digits or not, is sent to the
         ' mirror.
         If avbox.Text = "" Then
@@ -171,13 +171,13 @@ Partial Public Class MetroForm
             End Try
         End If
     End Sub
-    Private Sub 使用条款ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 使用条款ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 使用条款ToolStripMenuItem.Click
         MsgBox("和谐视频强力破解功能使用条款" & vbCrLf & vbCrLf & vbCrLf & "本功能可以使您观看被删除或给予审核的视频，该功能破解的视频，可能在中国大陆可能是违法违规的。" & vbCrLf & vbCrLf & "由于手动、自动破解分别为用户手动破解和系统破解的，后果由操作者承担，与客户端作者和哔哩哔哩弹幕视频网无关。" & vbCrLf & "如果需要举报视频，请在www.clientforum.example的哔哩哔哩PC客户端板块中的视频举报模块进行发帖举报。如举报属实，客户端将彻底屏蔽相应视频。", , "使用条款")
     End Sub
-    Private Sub CIDToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CIDToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CIDToolStripMenuItem.Click
         Form8.Show()
     End Sub
-    Private Sub apiurl_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub apiurl_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles apiurl.TextChanged
         ' Each change to apiurl loads its text in the diagnostic browser right away, passing it to
         ' Navigate exactly as it stands.
         WebBrowser2.Navigate(apiurl.Text)
@@ -259,39 +259,39 @@ Partial Public Class MetroForm
         End If
     End Sub
 
-    Private Sub 默认ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 默认ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 默认ToolStripMenuItem.Click
         ' Setting Style replaces the body's whole inline style, not just zoom, and the next page
         ' loaded starts without it. Document is only present once WebBrowser1 has loaded a page.
         WebBrowser1.Document.Body.Style = "zoom:100%"
     End Sub
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         WebBrowser1.Document.Body.Style = "zoom:50%"
     End Sub
-    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
         WebBrowser1.Document.Body.Style = "zoom:75%"
     End Sub
-    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
         WebBrowser1.Document.Body.Style = "zoom:125%"
     End Sub
-    Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
         WebBrowser1.Document.Body.Style = "zoom:150%"
     End Sub
-    Private Sub ToolStripMenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem6.Click
         WebBrowser1.Document.Body.Style = "zoom:200%"
     End Sub
-    Private Sub 登陆ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 登陆ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 登陆ToolStripMenuItem.Click
         WebBrowser1.Navigate("https://account.bilibili.com/login")
     End Sub
 
-    Private Sub 注册ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 注册ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 注册ToolStripMenuItem.Click
         WebBrowser1.Navigate("https://account.bilibili.com/register/phone")
     End Sub
 
-    Private Sub 找回密码ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 找回密码ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 找回密码ToolStripMenuItem.Click
         WebBrowser1.Navigate("https://account.bilibili.com/resetpwd")
     End Sub
 
-    Private Sub WebBrowser3_DocumentCompleted(ByVal sender As System.Object, ByVal e As WebBrowserDocumentCompletedEventArgs)
+    Private Sub WebBrowser3_DocumentCompleted(ByVal sender As System.Object, ByVal e As WebBrowserDocumentCompletedEventArgs) Handles WebBrowser3.DocumentCompleted
         Try
             Dim sr As New StreamReader(WebBrowser3.DocumentStream)
             Dim result As String
@@ -368,49 +368,49 @@ Partial Public Class MetroForm
         End Try
     End Sub
 
-    Private Sub 注销ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 注销ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 注销ToolStripMenuItem.Click
         WebBrowser1.Navigate("https://account.bilibili.com/login?act=exit")
     End Sub
 
-    Private Sub 会员中心ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 会员中心ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 会员中心ToolStripMenuItem1.Click
         WebBrowser1.Navigate("http://member.bilibili.com/")
     End Sub
 
-    Private Sub 账户中心ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 账户中心ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 账户中心ToolStripMenuItem.Click
         WebBrowser1.Navigate("https://account.bilibili.com/")
     End Sub
 
-    Private Sub 播放历史ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 播放历史ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 播放历史ToolStripMenuItem.Click
         WebBrowser1.Navigate("http://www.bilibili.com/account/history")
     End Sub
 
-    Private Sub 信息动态ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 信息动态ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 信息动态ToolStripMenuItem.Click
         WebBrowser1.Navigate("http://www.bilibili.com/account/dynamic")
     End Sub
 
-    Private Sub 我的私信ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 我的私信ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 我的私信ToolStripMenuItem.Click
         WebBrowser1.Navigate("http://member.bilibili.com/#message")
     End Sub
 
-    Private Sub 视频投稿ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 视频投稿ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 视频投稿ToolStripMenuItem.Click
         WebBrowser1.Navigate("http://member.bilibili.com/#video_submit")
     End Sub
 
-    Private Sub 收藏夹ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 收藏夹ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 收藏夹ToolStripMenuItem.Click
         WebBrowser1.Navigate("http://member.bilibili.com/#favorite_manage")
     End Sub
 
-    Private Sub 关注ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 关注ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 关注ToolStripMenuItem.Click
         WebBrowser1.Navigate("http://member.bilibili.com/#friend_manage")
     End Sub
 
-    Private Sub uname_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub uname_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uname.TextChanged
         ' The country suffix is stripped whenever the name changes; for example, "abc [CN]" with
         ' country CN becomes "abc".
         uname.Text = uname.Text.Replace(" [" + country.Text + "]", "")
     End Sub
 
-    Private Sub urlTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub urlTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles urlTimer.Tick
         ' This steps back two history entries and clears cidbox in between. GoBack returns False
         ' and stays put when there is no earlier page. Disabling the timer makes this run once per
         ' enable.
@@ -420,7 +420,7 @@ Partial Public Class MetroForm
         urlTimer.Enabled = False
     End Sub
 
-    Private Sub level_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub level_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles level.TextChanged
         ' Only "true" or "True" counts as signed in; an empty value, "false" or "TRUE" all show
         ' the signed-out menu. When signed in with level 3, name abc and uid 123, the items read
         ' "你好呀~ 3 abc" and "会员中心 UID:123".
@@ -466,7 +466,7 @@ Partial Public Class MetroForm
         End If
     End Sub
 
-    Private Sub push_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub push_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles push.TextChanged
         ' Only the exact text "1" opens Form9; any other value leaves it alone.
         If (push.Text = "1") Then
             Form9.Show()

@@ -2,25 +2,26 @@ Imports System.IO
 Imports System.Globalization.CultureInfo
 Imports System.IO.Compression
 Imports System.Net
+Imports ResizeDirection = BiliPlayer.MetroForm.ResizeDirection
 
 Partial Public Class player
     Inherits System.Windows.Forms.Form
 
-    Private Sub 我要反馈加QQ群123347089ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 我要反馈加QQ群123347089ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 我要反馈加QQ群123347089ToolStripMenuItem.Click
         Process.Start("http://shang.qq.com/wpa/qunwpa?idkey=YOUR_QQ_GROUP_KEY")
 
     End Sub
 
-    Private Sub Label1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Label1.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left And Not Me.WindowState = FormWindowState.Maximized Then
             MoveForm()
         End If
     End Sub
 
-    Private Sub Label1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Label1.MouseMove
         resizeDir = ResizeDirection.None
     End Sub
-    Private Sub reload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub reload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles reload.Click
         Label2.Visible = True
         Label2.Text = load1.Text
         bipc:
@@ -40,7 +41,7 @@ Partial Public Class player
             End If
         End Try
     End Sub
-    Private Sub 重新解析重新调用BIPCToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 重新解析重新调用BIPCToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 重新解析重新调用BIPCToolStripMenuItem.Click
         bipc:
         Label2.Visible = True
         Label2.Text = load1.Text
@@ -60,7 +61,7 @@ Partial Public Class player
             End If
         End Try
     End Sub
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         If GroupBox1.Visible = False Then
             Dim 文件存在 As Boolean
             Dim Path As Object
@@ -81,7 +82,7 @@ Partial Public Class player
             Button7.Text = "展开评论"
         End If
     End Sub
-    Private Sub player_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub player_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         If sizetext.Text = "普通" AndAlso Me.WindowState = FormWindowState.Maximized Then
             sizetext.Text = "最大化"
             Me.WindowState = FormWindowState.Normal
@@ -112,11 +113,11 @@ Partial Public Class player
 
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         MsgBox("视频名称：" & video.Text & vbCrLf & vbCrLf & "弹幕ID：" & cidinfo.Text & "  视频源：" & from.Text & vbCrLf & vbCrLf & "UP主：" & upzhu.Text & "  投稿时间：" & fabu.Text & "  分类：" & fenlei.Text & vbCrLf & vbCrLf & "硬币：" & coin.Text & "  播放：" & playshu.Text & "  收藏：" & shoucang.Text & "  总P数：" & allpages.Text & "  当前P数：" & p.Text & vbCrLf & vbCrLf & "标签(TAG)：" & vbCrLf & tag.Text & vbCrLf & vbCrLf & "视频简介：" & vbCrLf & jieshao.Text & vbCrLf, MsgBoxStyle.OkOnly, "视频信息" & "  AV" & aid.Text)
     End Sub
 
-    Private Sub Timer6_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer6_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer6.Tick
         Timer4.Enabled = True
         Timer6.Enabled = False
         Application.DoEvents()
@@ -611,11 +612,11 @@ end13:
 
     End Sub
 
-    Private Sub iku_Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripDropDownClosingEventArgs)
+    Private Sub iku_Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripDropDownClosingEventArgs) Handles iku.Closing
         re.Text = "▼"
     End Sub
 
-    Private Sub iku_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub iku_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles iku.Opening
         re.Text = "▲"
     End Sub
 

@@ -1,5 +1,21 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class player
     Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -634,6 +650,7 @@ Partial Class player
         Me.play.Name = "play"
         Me.play.Size = New System.Drawing.Size(276, 26)
         Me.play.TabIndex = 51
+        Me.play.Text = "play"
         Me.play.Visible = False
         '
         'hd
@@ -726,6 +743,7 @@ Partial Class player
         '
         'Timer6
         '
+        Me.Timer6.Enabled = True
         Me.Timer6.Interval = 400
         '
         'mletv
@@ -1044,4 +1062,91 @@ Partial Class player
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents TrackBar1 As System.Windows.Forms.TrackBar
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents WebBrowser1 As System.Windows.Forms.WebBrowser
+    Friend WithEvents iku As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 重新解析重新调用BIPCToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 重新加载ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 切换清晰度通道ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 切换到原版ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 切换到承包播放器BiliBiliToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 切换迷你播放器不能发弹幕ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 切换清晰度ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents B画质ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 换PToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 下载视频音乐QwQToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 去BiliBiliToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 在首页窗口访问UPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 我要反馈加QQ群123347089ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PC客户端ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 开发者ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 开启ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 关闭ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 视频信息ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents re As System.Windows.Forms.Button
+    Friend WithEvents aid As System.Windows.Forms.TextBox
+    Friend WithEvents cid As System.Windows.Forms.TextBox
+    Friend WithEvents p As System.Windows.Forms.TextBox
+    Friend WithEvents html1 As System.Windows.Forms.TextBox
+    Friend WithEvents html2 As System.Windows.Forms.TextBox
+    Friend WithEvents html3 As System.Windows.Forms.TextBox
+    Friend WithEvents video As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents upzhu As System.Windows.Forms.TextBox
+    Friend WithEvents upmid As System.Windows.Forms.TextBox
+    Friend WithEvents jieshao As System.Windows.Forms.TextBox
+    Friend WithEvents playshu As System.Windows.Forms.TextBox
+    Friend WithEvents coin As System.Windows.Forms.TextBox
+    Friend WithEvents shoucang As System.Windows.Forms.TextBox
+    Friend WithEvents fabu As System.Windows.Forms.TextBox
+    Friend WithEvents tag As System.Windows.Forms.TextBox
+    Friend WithEvents from As System.Windows.Forms.TextBox
+    Friend WithEvents fenlei As System.Windows.Forms.TextBox
+    Friend WithEvents mini1 As System.Windows.Forms.TextBox
+    Friend WithEvents mini2 As System.Windows.Forms.TextBox
+    Friend WithEvents mini3 As System.Windows.Forms.TextBox
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents hy As System.Windows.Forms.TextBox
+    Friend WithEvents allpages As System.Windows.Forms.TextBox
+    Friend WithEvents play As System.Windows.Forms.TextBox
+    Friend WithEvents hd As System.Windows.Forms.TextBox
+    Friend WithEvents fhd As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents load1 As System.Windows.Forms.TextBox
+    Friend WithEvents load2 As System.Windows.Forms.TextBox
+    Friend WithEvents Timer3 As System.Windows.Forms.Timer
+    Friend WithEvents Timer4 As System.Windows.Forms.Timer
+    Friend WithEvents Timer5 As System.Windows.Forms.Timer
+    Friend WithEvents hallpages As System.Windows.Forms.TextBox
+    Friend WithEvents WebBrowser2 As System.Windows.Forms.WebBrowser
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents Timer6 As System.Windows.Forms.Timer
+    Friend WithEvents BIPCBACKUP As System.Windows.Forms.Timer
+    Friend WithEvents mletv As System.Windows.Forms.Button
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 黑屏错误ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 只有广告ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 黑屏错误 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents apitemp As System.Windows.Forms.TextBox
+    Friend WithEvents reload As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents WebBrowser3 As System.Windows.Forms.WebBrowser
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents com1 As System.Windows.Forms.TextBox
+    Friend WithEvents com2 As System.Windows.Forms.TextBox
+    Friend WithEvents cidinfo As System.Windows.Forms.TextBox
+    Friend WithEvents full_reload As System.Windows.Forms.Timer
+    Friend WithEvents Timer7 As System.Windows.Forms.Timer
+    Friend WithEvents sizetext As System.Windows.Forms.TextBox
+    Friend WithEvents 聚合体验接口推荐可破解大部分版权番ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 点我试试首选推荐ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class

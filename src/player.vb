@@ -7,7 +7,117 @@ Imports System.Xml
 Partial Public Class player
   Inherits System.Windows.Forms.Form
 
-  Private Sub 切换迷你播放器不能发弹幕ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+  ' Win32 hit-test and message numbers; the designer uses them as plain numbers.
+  Const HTLEFT As Integer = 10
+  Const HTRIGHT As Integer = 11
+  Const HTTOPRIGHT As Integer = 14
+  Const HTBORDER As Integer = 18
+  Const WM_NCLBUTTONDOWN As Integer = &HA1
+
+  ' c counts Timer6's silent retries, goback marks that MetroForm has been stepped back, and
+  ' pagenum marks that the page menu has been built.
+  Dim c
+  Dim goback
+  Dim pagenum
+  Dim resizeDir As MetroForm.ResizeDirection
+
+  ''' <summary>
+  ''' Drags the borderless window with the mouse until the left button is released.
+  ''' </summary>
+  Private Sub MoveForm()
+    Dim grip As New Point(Cursor.Position.X - Left, Cursor.Position.Y - Top)
+    Do While Control.MouseButtons = MouseButtons.Left
+      Location = New Point(Cursor.Position.X - grip.X, Cursor.Position.Y - grip.Y)
+      Application.DoEvents()
+      System.Threading.Thread.Sleep(10)
+    Loop
+  End Sub
+
+  Private Sub cid_TextChanged(sender As System.Object, e As System.EventArgs) Handles cid.TextChanged
+    If cid.Text <> "" Then
+      cidinfo.Text = cid.Text
+    End If
+  End Sub
+
+  ''' <summary>
+  ''' Writes the default player page for cidinfo to temp.html and opens it.
+  ''' </summary>
+  Private Sub cidinfo_TextChanged(sender As System.Object, e As System.EventArgs) Handles cidinfo.TextChanged, 切换到原版ToolStripMenuItem.Click
+    If cidinfo.Text = "" Then Exit Sub
+    My.Computer.FileSystem.WriteAllText(Application.StartupPath & "/temp.html", html1.Text & cidinfo.Text & html2.Text & play.Text & html3.Text, False, System.Text.Encoding.Default)
+    WebBrowser1.Navigate(Application.StartupPath & "/temp.html")
+  End Sub
+
+  Private Sub video_TextChanged(sender As System.Object, e As System.EventArgs) Handles video.TextChanged
+    Me.Text = video.Text
+    Label1.Text = "正在播放：" & video.Text
+  End Sub
+
+  ''' <summary>
+  ''' Waits for WebBrowser2's info document, writes it to api.xml, takes its cid and reloads the
+  ''' fields through Timer1.
+  ''' </summary>
+  Private Sub Timer2_Tick(sender As System.Object, e As System.EventArgs) Handles Timer2.Tick
+    If WebBrowser2.IsBusy Then Exit Sub
+    Timer2.Enabled = False
+    Dim output As String = WebBrowser2.DocumentText
+    My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\api.xml", output, False)
+    Dim cidTag As String = System.Text.RegularExpressions.Regex.Match(output, "cid>[0-9]*</cid").ToString()
+    cidinfo.Text = System.Text.RegularExpressions.Regex.Match(cidTag, "[0-9]{1,99999999}").ToString()
+    Timer1.Enabled = True
+  End Sub
+
+  ''' <summary>
+  ''' A page item of the 换P menu: its Tag is the page number.
+  ''' </summary>
+  Private Sub gotop_Click(sender As System.Object, e As System.EventArgs)
+    p.Text = sender.Tag
+    重新解析重新调用BIPCToolStripMenuItem_Click(sender, e)
+  End Sub
+
+  Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+    Me.Close()
+  End Sub
+
+  Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
+    If Me.WindowState = FormWindowState.Normal Then
+      Me.WindowState = FormWindowState.Maximized
+    Else
+      Me.WindowState = FormWindowState.Normal
+    End If
+  End Sub
+
+  Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
+    Me.WindowState = FormWindowState.Minimized
+  End Sub
+
+  Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles Button5.Click
+    If Button5.Text = "取消" Then
+      Me.TopMost = False
+      Button5.Text = "置顶"
+    Else
+      Me.TopMost = True
+      Button5.Text = "取消"
+    End If
+  End Sub
+
+  Private Sub TrackBar1_ValueChanged(sender As System.Object, e As System.EventArgs) Handles TrackBar1.ValueChanged
+    Me.Opacity = (100 - TrackBar1.Value) / 100
+  End Sub
+
+  Private Sub re_Click(sender As System.Object, e As System.EventArgs) Handles re.Click
+    iku.Show(re, New Point(0, re.Height))
+  End Sub
+
+  Private Sub 重新加载ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 重新加载ToolStripMenuItem.Click
+    WebBrowser1.Refresh()
+  End Sub
+
+  Private Sub 下载视频音乐QwQToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 下载视频音乐QwQToolStripMenuItem.Click
+    Process.Start("http://www.bilibilijj.com/video/av" & aid.Text)
+  End Sub
+
+  Private Sub 切换迷你播放器不能发弹幕ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 切换迷你播放器不能发弹幕ToolStripMenuItem.Click
     Dim appPath As String = (Application.StartupPath & "/temp.html")
     Dim pathExists As Boolean = My.Computer.FileSystem.FileExists(appPath)
     If Not pathExists Then
@@ -20,10 +130,10 @@ Partial Public Class player
     Me.Text = "『迷你』 " & video.Text
     Label1.Text = "正在播放：『迷你』 " & video.Text
   End Sub
-  Private Sub upzhu_TextChanged(sender As System.Object, e As System.EventArgs)
+  Private Sub upzhu_TextChanged(sender As System.Object, e As System.EventArgs) Handles upzhu.TextChanged
     在首页窗口访问UPToolStripMenuItem.Text = "用首页窗口进入UP主：" & upzhu.Text & " 的空间"
   End Sub
-  Private Sub 在首页窗口访问UPToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+  Private Sub 在首页窗口访问UPToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 在首页窗口访问UPToolStripMenuItem.Click
     ' If no uploader id was read, the user gets a message and no URL is built.
     If upmid.Text = "" Then
       MsgBox("额。。。客户端开小差没有获取到UP主账号")
@@ -35,11 +145,11 @@ Partial Public Class player
       MetroForm.TopMost = False
     End If
   End Sub
-  Private Sub 视频信息ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+  Private Sub 视频信息ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 视频信息ToolStripMenuItem.Click
     ' The dialog title carries the AV number, and the body lists every field filled in by Timer1.
     MsgBox("视频名称：" & video.Text & vbCrLf & vbCrLf & "弹幕ID：" & cidinfo.Text & "  视频源：" & from.Text & vbCrLf & vbCrLf & "UP主：" & upzhu.Text & "  投稿时间：" & fabu.Text & "  分类：" & fenlei.Text & vbCrLf & vbCrLf & "硬币：" & coin.Text & "  播放：" & playshu.Text & "  收藏：" & shoucang.Text & "  总P数：" & allpages.Text & "  当前P数：" & p.Text & vbCrLf & vbCrLf & "标签(TAG)：" & vbCrLf & tag.Text & vbCrLf & vbCrLf & "视频简介：" & vbCrLf & jieshao.Text & vbCrLf, , "视频信息  AV" & aid.Text)
   End Sub
-  Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs)
+  Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
     ' Timer4 is armed first so its loading text can show while the reads run. DoEvents pumps
     ' messages between steps, so Timer4 can tick in the middle of this method.
     Timer4.Enabled = True
@@ -404,7 +514,7 @@ lb11:
     Timer1.Enabled = False
     Timer3.Enabled = True
   End Sub
-  Private Sub 切换到承包播放器BiliBiliToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+  Private Sub 切换到承包播放器BiliBiliToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 切换到承包播放器BiliBiliToolStripMenuItem.Click
     Dim appPath As String = (Application.StartupPath & "/temp.html")
     Dim pathExists As Boolean = My.Computer.FileSystem.FileExists(appPath)
     ' This overwrites temp.html with the 承包 player, built from cidinfo with "cb" in the player
@@ -414,7 +524,7 @@ lb11:
     Me.Text = "『承包播放器』 " & video.Text
     Label1.Text = "正在播放：『承包播放器』 " & video.Text
   End Sub
-  Private Sub Button4_Click(sender As System.Object, e As System.EventArgs)
+  Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles Button4.Click, 去BiliBiliToolStripMenuItem.Click
     If aid.Text = "" Then
       If MsgBox("额。。。客户端开小差没有获取到AV号") <> CType(vbEmpty, MsgBoxResult) Then
       End If
@@ -423,13 +533,13 @@ lb11:
       Process.Start("http://www.bilibili.com/video/av" & aid.Text)
     End If
   End Sub
-  Private Sub 黑屏错误_Click(sender As System.Object, e As System.EventArgs)
+  Private Sub 黑屏错误_Click(sender As System.Object, e As System.EventArgs) Handles 黑屏错误.Click
     ' The error button opens ContextMenuStrip1 at the cursor so the user can choose another
     ' player.
     ContextMenuStrip1.Show(System.Windows.Forms.Cursor.Position)
   End Sub
 
-  Private Sub Timer3_Tick(sender As System.Object, e As System.EventArgs)
+  Private Sub Timer3_Tick(sender As System.Object, e As System.EventArgs) Handles Timer3.Tick
     Timer3.Enabled = False
     ' Setting TopMost to True before the final value raises the window once, even when Button5
     ' leaves it unpinned. The final TopMost value follows Button5, and "取消" means stay on top.
@@ -444,7 +554,7 @@ lb11:
     ' during that first Timer1 tick.
     cid.Text = ""
   End Sub
-  Private Sub Timer4_Tick(sender As System.Object, e As System.EventArgs)
+  Private Sub Timer4_Tick(sender As System.Object, e As System.EventArgs) Handles Timer4.Tick
     Timer4.Enabled = False
     Me.TopMost = True
     ' load1 and load2 hold the status texts that Timer4 and Timer5 put in Label2 at each stage of
@@ -456,7 +566,7 @@ lb11:
       Me.TopMost = False
     End If
   End Sub
-  Private Sub Timer5_Tick(sender As System.Object, e As System.EventArgs)
+  Private Sub Timer5_Tick(sender As System.Object, e As System.EventArgs) Handles Timer5.Tick
     Timer5.Enabled = False
     Label2.Text = load2.Text
     Me.TopMost = True
@@ -477,10 +587,10 @@ lb11:
     cid.Text = ""
   End Sub
 
-  Private Sub PC客户端ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+  Private Sub PC客户端ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PC客户端ToolStripMenuItem.Click
     Form4.Show()
   End Sub
-  Private Sub allpages_TextChanged(sender As System.Object, e As System.EventArgs)
+  Private Sub allpages_TextChanged(sender As System.Object, e As System.EventArgs) Handles allpages.TextChanged
     ' pagenum makes this run once. Without it, each later text change would append another full
     ' set of page items. Even a first change that is not numeric sets pagenum and hides the menu
     ' for good.
