@@ -5,7 +5,7 @@ Partial Public Class MetroForm
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents watchcidbox As System.Windows.Forms.TextBox
-    Friend WithEvents WebBrowser2 As System.Windows.Forms.WebBrowser
+    Friend WithEvents WebBrowser2 As DocumentWebBrowser
     Friend WithEvents apitemp As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.TextBox
 

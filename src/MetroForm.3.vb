@@ -23,7 +23,7 @@ Partial Public Class MetroForm
     Friend WithEvents 登陆ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 注册ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 找回密码ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents WebBrowser3 As System.Windows.Forms.WebBrowser
+    Friend WithEvents WebBrowser3 As DocumentWebBrowser
     Friend WithEvents usertemp As System.Windows.Forms.TextBox
     Friend WithEvents 你好呀ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 注销ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
