@@ -1,0 +1,125 @@
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+''' <summary>
+''' Runs the program through its own start (My.Application's Main, MetroForm as the main form) on a
+''' UI thread of its own, and each test on that thread. A test that closes the home window ends
+''' that run; the next test starts the program again. Message boxes are answered from Answers (No
+''' for a Yes/No box, OK otherwise, when none is queued) and their texts kept in Dialogs.
+''' </summary>
+Public Module Ui
+    Private appThread As Thread
+    Private homeWindow As BiliPlayer.MetroForm
+    Private watcher As System.Windows.Forms.Timer
+    Private ReadOnly answered As New HashSet(Of Form)
+    Public ReadOnly Dialogs As New List(Of String)
+    Public ReadOnly Answers As New Queue(Of DialogResult)
+    Public ReadOnly DataFile As String = Environment.GetEnvironmentVariable("STUB_DATA")
+    Public ReadOnly OpenLog As String = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
+
+    Public ReadOnly Property Home As BiliPlayer.MetroForm
+        Get
+            Return homeWindow
+        End Get
+    End Property
+
+    Public Sub Run(test As Action)
+        If appThread Is Nothing OrElse Not appThread.IsAlive OrElse homeWindow.IsDisposed Then Start()
+        Dim failure As ExceptionDispatchInfo = Nothing
+        homeWindow.Invoke(New MethodInvoker(
+            Sub()
+                Try
+                    Reset()
+                    test()
+                Catch ex As Exception
+                    failure = ExceptionDispatchInfo.Capture(ex)
+                End Try
+            End Sub))
+        If failure IsNot Nothing Then failure.Throw()
+    End Sub
+
+    Private Sub Start()
+        ThreadPool.SetMinThreads(16, 16)
+        homeWindow = Nothing
+        appThread = New Thread(Sub() BiliPlayer.My.MyApplication.Main(New String() {}))
+        appThread.IsBackground = True
+        appThread.SetApartmentState(ApartmentState.STA)
+        appThread.Start()
+        Dim deadline As Date = Now.AddSeconds(30)
+        Do While homeWindow Is Nothing
+            If Now > deadline Then Throw New TimeoutException("the home window did not open")
+            Thread.Sleep(50)
+            Try
+                homeWindow = Application.OpenForms.OfType(Of BiliPlayer.MetroForm)().FirstOrDefault(Function(f) f.IsHandleCreated AndAlso Not f.IsDisposed)
+            Catch ex As InvalidOperationException
+            End Try
+        Loop
+        homeWindow.Invoke(New MethodInvoker(
+            Sub()
+                watcher = New System.Windows.Forms.Timer With {.Interval = 50}
+                AddHandler watcher.Tick, AddressOf AnswerMessageBoxes
+                watcher.Start()
+            End Sub))
+    End Sub
+
+    ''' <summary>
+    ''' Closes what an earlier test left open, forgets its dialogs and empties the launcher's log.
+    ''' </summary>
+    Private Sub Reset()
+        For Each window In Application.OpenForms.Cast(Of Form)().ToList()
+            If window IsNot homeWindow AndAlso Not window.InvokeRequired Then window.Close()
+        Next
+        Dialogs.Clear()
+        Answers.Clear()
+        If File.Exists(OpenLog) Then File.Delete(OpenLog)
+    End Sub
+
+    Private Sub AnswerMessageBoxes(sender As Object, e As EventArgs)
+        For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+            If Not answered.Add(box) Then Continue For
+            Dim field = Function(name As String) box.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
+            Dialogs.Add(CStr(field("msgbox_text")))
+            Dim buttons As MessageBoxButtons = CType(field("msgbox_buttons"), MessageBoxButtons)
+            If Answers.Count > 0 Then
+                box.DialogResult = Answers.Dequeue()
+            ElseIf buttons = MessageBoxButtons.YesNo Then
+                box.DialogResult = DialogResult.No
+            Else
+                box.DialogResult = DialogResult.OK
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Pumps the window messages until the condition holds, or fails the test after 15 seconds.
+    ''' </summary>
+    Public Sub WaitFor(condition As Func(Of Boolean), what As String)
+        Dim deadline As Date = Now.AddSeconds(15)
+        Do Until condition()
+            If Now > deadline Then Throw New TimeoutException("timed out waiting for " & what & "; dialogs: " & String.Join(" | ", Dialogs))
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' Pumps the window messages for a while, for checks that something does not happen.
+    ''' </summary>
+    Public Sub Pump(milliseconds As Integer)
+        Dim deadline As Date = Now.AddMilliseconds(milliseconds)
+        Do While Now < deadline
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+    Public Function Opened(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().LastOrDefault()
+    End Function
+
+    Public Function OpenedAddresses() As String()
+        If Not File.Exists(OpenLog) Then Return New String() {}
+        Return File.ReadAllLines(OpenLog)
+    End Function
+End Module
