@@ -1,15 +1,13 @@
 Imports System.Reflection
-Imports System.Runtime.ExceptionServices
 Imports System.Threading
+Imports System.Threading.Tasks
 
 ''' <summary>
-''' Runs the program through its own start (My.Application's Main, MetroForm as the main form) on a
-''' UI thread of its own, and each test on that thread. A test that closes the home window ends
-''' that run; the next test starts the program again. Message boxes are answered from Answers (No
+''' Runs each test on the thread of the program's home window (Program runs the program there
+''' through its own start). Message boxes are answered from Answers (No
 ''' for a Yes/No box, OK otherwise, when none is queued) and their texts kept in Dialogs.
 ''' </summary>
 Public Module Ui
-    Private appThread As Thread
     Private homeWindow As BiliPlayer.MetroForm
     Private watcher As System.Windows.Forms.Timer
     Private ReadOnly answered As New HashSet(Of Form)
@@ -24,29 +22,36 @@ Public Module Ui
         End Get
     End Property
 
-    Public Sub Run(test As Action)
-        If appThread Is Nothing OrElse Not appThread.IsAlive OrElse homeWindow.IsDisposed Then Start()
-        Dim failure As ExceptionDispatchInfo = Nothing
-        homeWindow.Invoke(New MethodInvoker(
-            Sub()
-                Try
-                    Reset()
-                    test()
-                Catch ex As Exception
-                    failure = ExceptionDispatchInfo.Capture(ex)
-                End Try
-            End Sub))
-        If failure IsNot Nothing Then failure.Throw()
-    End Sub
+    ''' <summary>
+    ''' Starts the test when the program's window loop is next idle, so that it never runs inside
+    ''' one of the program's own handlers.
+    ''' </summary>
+    Public Function Run(test As Action) As Task
+        FindHome()
+        Dim outcome As New TaskCompletionSource(Of Boolean)()
+        Dim start As EventHandler = Nothing
+        start = Sub(sender, e)
+                    RemoveHandler Application.Idle, start
+                    Try
+                        Reset()
+                        test()
+                        outcome.SetResult(True)
+                    Catch ex As Exception
+                        outcome.SetException(ex)
+                    End Try
+                End Sub
+        homeWindow.BeginInvoke(New MethodInvoker(Sub() AddHandler Application.Idle, start))
+        Return outcome.Task
+    End Function
 
-    Private Sub Start()
-        ThreadPool.SetMinThreads(16, 16)
-        homeWindow = Nothing
-        appThread = New Thread(Sub() BiliPlayer.My.MyApplication.Main(New String() {}))
-        appThread.IsBackground = True
-        appThread.SetApartmentState(ApartmentState.STA)
-        appThread.Start()
+    ''' <summary>
+    ''' Waits for the home window of the program's current run (Program starts a new run when a test
+    ''' has closed it) and gives its thread a watcher for message boxes.
+    ''' </summary>
+    Private Sub FindHome()
+        If homeWindow IsNot Nothing AndAlso Not homeWindow.IsDisposed Then Return
         Dim deadline As Date = Now.AddSeconds(30)
+        homeWindow = Nothing
         Do While homeWindow Is Nothing
             If Now > deadline Then Throw New TimeoutException("the home window did not open")
             Thread.Sleep(50)
@@ -61,6 +66,7 @@ Public Module Ui
                 AddHandler watcher.Tick, AddressOf AnswerMessageBoxes
                 watcher.Start()
             End Sub))
+        CloseWhenFinished(homeWindow)
     End Sub
 
     ''' <summary>
@@ -80,6 +86,7 @@ Public Module Ui
             If Not answered.Add(box) Then Continue For
             Dim field = Function(name As String) box.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
             Dialogs.Add(CStr(field("msgbox_text")))
+            Console.WriteLine("message box: " & Dialogs.Last())
             Dim buttons As MessageBoxButtons = CType(field("msgbox_buttons"), MessageBoxButtons)
             If Answers.Count > 0 Then
                 box.DialogResult = Answers.Dequeue()

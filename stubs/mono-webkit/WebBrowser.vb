@@ -157,6 +157,7 @@ Namespace Mono.WebKit
         Public Function Back() As Boolean
             If Not CanGoBack Then Return False
             index -= 1
+            finishing = Nothing
             loader.Enabled = True
             Return True
         End Function
@@ -164,6 +165,7 @@ Namespace Mono.WebKit
         Public Function Forward() As Boolean
             If Not CanGoForward Then Return False
             index += 1
+            finishing = Nothing
             loader.Enabled = True
             Return True
         End Function
@@ -172,6 +174,7 @@ Namespace Mono.WebKit
             If history.Count > index + 1 Then history.RemoveRange(index + 1, history.Count - index - 1)
             history.Add(Absolute(url))
             index = history.Count - 1
+            finishing = Nothing
             loader.Enabled = True
         End Sub
 
@@ -180,6 +183,7 @@ Namespace Mono.WebKit
         End Sub
 
         Public Sub Reload()
+            finishing = Nothing
             If index >= 0 Then loader.Enabled = True
         End Sub
 
@@ -200,15 +204,28 @@ Namespace Mono.WebKit
             Return url
         End Function
 
+        ' The address whose load has been committed and whose completion is still to be raised.
+        Private finishing As String
+
+        ''' <summary>
+        ''' One tick loads the current history entry and raises Navigating and Navigated; the next
+        ''' raises DocumentCompleted, as a browser posts its completion apart from the navigation.
+        ''' </summary>
         Private Sub loader_Tick(sender As Object, e As EventArgs) Handles loader.Tick
             loader.Enabled = False
-            Dim url As String = history(index)
-            RaiseEvent LoadStarted(Me, New LoadStartedEventArgs(url, ""))
-            Dim text As String = Fetch(url)
-            current = Page.Create(url, text)
-            RaiseEvent LoadCommited(Me, New LoadCommitedEventArgs(url))
-            RaiseEvent ProgressChanged(Me, New ProgressChangedEventArgs(1, 1))
-            RaiseEvent LoadFinished(Me, New LoadFinishedEventArgs(url))
+            If finishing IsNot Nothing Then
+                Dim url As String = finishing
+                finishing = Nothing
+                RaiseEvent ProgressChanged(Me, New ProgressChangedEventArgs(1, 1))
+                RaiseEvent LoadFinished(Me, New LoadFinishedEventArgs(url))
+            Else
+                Dim url As String = history(index)
+                RaiseEvent LoadStarted(Me, New LoadStartedEventArgs(url, ""))
+                current = Page.Create(url, Fetch(url))
+                finishing = url
+                loader.Enabled = True
+                RaiseEvent LoadCommited(Me, New LoadCommitedEventArgs(url))
+            End If
         End Sub
 
         ''' <summary>
