@@ -31,13 +31,19 @@ Public Module Program
     End Function
 
     ''' <summary>
-    ''' Closes the home window once the tests are done, so that the program's run ends.
+    ''' Closes the program's windows, the home window last, once the tests are done, so that the
+    ''' program's run ends.
     ''' </summary>
     Public Sub CloseWhenFinished(home As Form)
         ThreadPool.QueueUserWorkItem(
             Sub(state)
                 finished.WaitOne()
-                home.BeginInvoke(New MethodInvoker(AddressOf home.Close))
+                home.BeginInvoke(New MethodInvoker(
+                    Sub()
+                        For Each window In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+                            window.Close()
+                        Next
+                    End Sub))
             End Sub)
     End Sub
 End Module
