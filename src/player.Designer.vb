@@ -743,7 +743,6 @@ Partial Class player
         '
         'Timer6
         '
-        Me.Timer6.Enabled = True
         Me.Timer6.Interval = 400
         '
         'mletv

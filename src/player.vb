@@ -33,6 +33,14 @@ Partial Public Class player
     Loop
   End Sub
 
+  ''' <summary>
+  ''' Timer6 loads the new player once it is shown; MetroForm fills cid, hallpages, aid and p just
+  ''' after Show. A player that is created but never shown loads nothing.
+  ''' </summary>
+  Private Sub player_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Timer6.Enabled = True
+  End Sub
+
   Private Sub cid_TextChanged(sender As System.Object, e As System.EventArgs) Handles cid.TextChanged
     If cid.Text <> "" Then
       cidinfo.Text = cid.Text

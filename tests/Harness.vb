@@ -70,7 +70,8 @@ Public Module Ui
     End Sub
 
     ''' <summary>
-    ''' Closes what an earlier test left open, forgets its dialogs and empties the launcher's log.
+    ''' Closes what an earlier test left open, forgets its dialogs, empties the launcher's log and
+    ''' opens the home page twice, so that the player's two steps back land on it.
     ''' </summary>
     Private Sub Reset()
         For Each window In Application.OpenForms.Cast(Of Form)().ToList()
@@ -79,6 +80,10 @@ Public Module Ui
         Dialogs.Clear()
         Answers.Clear()
         If File.Exists(OpenLog) Then File.Delete(OpenLog)
+        For Each visit In {1, 2}
+            homeWindow.WebBrowser1.Navigate("http://www.bilibili.com/")
+            WaitFor(Function() Not homeWindow.WebBrowser1.IsBusy AndAlso homeWindow.linkbox.Text = "http://www.bilibili.com/", "the home page")
+        Next
     End Sub
 
     Private Sub AnswerMessageBoxes(sender As Object, e As EventArgs)
@@ -104,7 +109,7 @@ Public Module Ui
     Public Sub WaitFor(condition As Func(Of Boolean), what As String)
         Dim deadline As Date = Now.AddSeconds(15)
         Do Until condition()
-            If Now > deadline Then Throw New TimeoutException("timed out waiting for " & what & "; dialogs: " & String.Join(" | ", Dialogs))
+            If Now > deadline Then Throw New TimeoutException("timed out waiting for " & what & "; dialogs: " & String.Join(" | ", Dialogs) & "; home at " & homeWindow.linkbox.Text & If(homeWindow.WebBrowser1.IsBusy, " (loading)", ""))
             Application.DoEvents()
             Thread.Sleep(10)
         Loop
@@ -129,4 +134,20 @@ Public Module Ui
         If Not File.Exists(OpenLog) Then Return New String() {}
         Return File.ReadAllLines(OpenLog)
     End Function
+End Module
+
+Public Module Data
+    ''' <summary>
+    ''' Runs the action with one text of the stub server's data file replaced, then restores it.
+    ''' </summary>
+    Public Sub WithData(find As String, replacement As String, action As Action)
+        Dim original As String = File.ReadAllText(DataFile)
+        Assert.Contains(find, original)
+        File.WriteAllText(DataFile, original.Replace(find, replacement))
+        Try
+            action()
+        Finally
+            File.WriteAllText(DataFile, original)
+        End Try
+    End Sub
 End Module

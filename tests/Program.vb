@@ -15,6 +15,7 @@ Public Module Program
 
     Public Function Main(args As String()) As Integer
         Dim runner = AssemblyRunner.WithoutAppDomain(Assembly.GetExecutingAssembly().Location)
+        runner.OnTestStarting = Sub(info) Console.WriteLine("[RUN] " & info.TestDisplayName)
         runner.OnTestPassed = Sub(info) Interlocked.Increment(passed)
         runner.OnTestFailed =
             Sub(info)

@@ -157,7 +157,7 @@ Namespace Mono.WebKit
         Public Function Back() As Boolean
             If Not CanGoBack Then Return False
             index -= 1
-            finishing = Nothing
+            pending = "load"
             loader.Enabled = True
             Return True
         End Function
@@ -165,7 +165,7 @@ Namespace Mono.WebKit
         Public Function Forward() As Boolean
             If Not CanGoForward Then Return False
             index += 1
-            finishing = Nothing
+            pending = "load"
             loader.Enabled = True
             Return True
         End Function
@@ -174,7 +174,7 @@ Namespace Mono.WebKit
             If history.Count > index + 1 Then history.RemoveRange(index + 1, history.Count - index - 1)
             history.Add(Absolute(url))
             index = history.Count - 1
-            finishing = Nothing
+            pending = "load"
             loader.Enabled = True
         End Sub
 
@@ -182,9 +182,15 @@ Namespace Mono.WebKit
             Go(url)
         End Sub
 
+        ''' <summary>
+        ''' Loads the current document again without raising any event, as Internet Explorer's
+        ''' refresh does (Mono's WinForms also calls it whenever the control is shown or hidden).
+        ''' </summary>
         Public Sub Reload()
-            finishing = Nothing
-            If index >= 0 Then loader.Enabled = True
+            If index >= 0 AndAlso pending Is Nothing Then
+                pending = "refresh"
+                loader.Enabled = True
+            End If
         End Sub
 
         Public Sub Reload(opt As ReloadOption)
@@ -204,28 +210,32 @@ Namespace Mono.WebKit
             Return url
         End Function
 
-        ' The address whose load has been committed and whose completion is still to be raised.
-        Private finishing As String
+        ' What the next tick does: "load" the current history entry (Navigating, Navigated),
+        ' "finish" it (DocumentCompleted), or "refresh" it without any event.
+        Private pending As String
 
         ''' <summary>
-        ''' One tick loads the current history entry and raises Navigating and Navigated; the next
-        ''' raises DocumentCompleted, as a browser posts its completion apart from the navigation.
+        ''' Loading and completing take a tick each, as a browser posts its completion apart from
+        ''' the navigation.
         ''' </summary>
         Private Sub loader_Tick(sender As Object, e As EventArgs) Handles loader.Tick
             loader.Enabled = False
-            If finishing IsNot Nothing Then
-                Dim url As String = finishing
-                finishing = Nothing
-                RaiseEvent ProgressChanged(Me, New ProgressChangedEventArgs(1, 1))
-                RaiseEvent LoadFinished(Me, New LoadFinishedEventArgs(url))
-            Else
-                Dim url As String = history(index)
-                RaiseEvent LoadStarted(Me, New LoadStartedEventArgs(url, ""))
-                current = Page.Create(url, Fetch(url))
-                finishing = url
-                loader.Enabled = True
-                RaiseEvent LoadCommited(Me, New LoadCommitedEventArgs(url))
-            End If
+            Dim url As String = history(index)
+            Select Case pending
+                Case "load"
+                    RaiseEvent LoadStarted(Me, New LoadStartedEventArgs(url, ""))
+                    current = Page.Create(url, Fetch(url))
+                    pending = "finish"
+                    loader.Enabled = True
+                    RaiseEvent LoadCommited(Me, New LoadCommitedEventArgs(url))
+                Case "finish"
+                    pending = Nothing
+                    RaiseEvent ProgressChanged(Me, New ProgressChangedEventArgs(1, 1))
+                    RaiseEvent LoadFinished(Me, New LoadFinishedEventArgs(url))
+                Case "refresh"
+                    pending = Nothing
+                    current = Page.Create(url, Fetch(url))
+            End Select
         End Sub
 
         ''' <summary>

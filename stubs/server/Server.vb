@@ -1,7 +1,8 @@
 ' Stand-in for every server the program talks to: the video client's API, parser, account and
 ' update hosts, the video site's pages and the download mirror. It is an HTTP proxy on 127.0.0.1
 ' (the program reaches it through http_proxy) that answers each request for any host from the data
-' file, read anew for every request, so a changed file changes the next answer.
+' file, read anew for every request, so a changed file changes the next answer. Like a signed
+' address, the info document's address carries the time it was given out.
 ' Usage: stub-server PORT DATA.xml
 Imports System.IO
 Imports System.Net
@@ -63,7 +64,7 @@ Module Server
             Case "api.videoclient.example", "api.videoparser.example"
                 If path = "/view.php" Then
                     If query("url") = "1" Then
-                        Return "http://" & url.Host & "/view.php?type=xml&page=" & query("page") & "&id=" & query("id")
+                        Return "http://" & url.Host & "/view.php?type=xml&page=" & query("page") & "&id=" & query("id") & "&ts=" & Date.UtcNow.Ticks
                     End If
                     Return Info(FindVideo(data, query("id")), query("page"))
                 ElseIf path = "/live.php" Then
@@ -77,7 +78,7 @@ Module Server
                                  "<user>" & account.@user & "</user>", "<level>" & account.@level & "</level>")
                 End If
             Case "update.videoclient.example"
-                If path = "/bver.htm" Then Return data.<version>.Value
+                If path = "/bver.htm" Then Return data.<version>.FirstOrDefault()?.Value
                 If path = "/push.htm" Then Return HtmlPage("推送", data.<push>.Value)
                 If path = "/" Then Return HtmlPage("下载", "<a href=""http://update.videoclient.example/BiliPlayer-" & data.<version>.Value & ".zip"">BiliPlayer " & data.<version>.Value & "</a>")
             Case "www.bilibili.com"
