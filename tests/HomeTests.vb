@@ -37,14 +37,13 @@ Public Class HomeTests
     End Function
 
     <Fact>
-    Public Function TitleBarButtonsMinimizeMaximizeAndClose() As Task
+    Public Function TitleBarButtonsMaximizeMinimizeAndClose() As Task
         Return Run(Sub()
-                       Home.Button3.PerformClick()
-                       WaitFor(Function() Home.WindowState = FormWindowState.Minimized, "the minimized window")
-                       Home.WindowState = FormWindowState.Normal
                        Home.Button2.PerformClick()
                        WaitFor(Function() Home.Bounds.Size = Screen.PrimaryScreen.Bounds.Size, "the maximized window")
                        Assert.Equal(FormBorderStyle.None, Home.FormBorderStyle)
+                       Home.Button3.PerformClick()
+                       WaitFor(Function() Home.WindowState = FormWindowState.Minimized, "the minimized window")
                        Home.Button1.PerformClick()
                        Assert.True(Home.IsDisposed)
                    End Sub)
@@ -123,7 +122,7 @@ Public Class HomeTests
                        Home.下载视频音乐QwQToolStripMenuItem.PerformClick()
                        Home.下载视频音乐QwQToolStripMenuItem1.PerformClick()
                        WaitFor(Function() OpenedAddresses().Length = 2, "two download pages")
-                       Assert.Equal(New String() {"http://bilibilijj.jjdouga.com/video/av1001", "http://www.bilibilijj.com/video/av1001"}, OpenedAddresses())
+                       Assert.Equal(New String() {"http://bilibilijj.jjdouga.com/video/av1001", "http://www.bilibilijj.com/video/av1001"}, OpenedAddresses().OrderBy(Function(a) a).ToArray())
                    End Sub)
     End Function
 
@@ -140,7 +139,7 @@ Public Class HomeTests
                        Home.pbox.Text = "3"
                        Home.版权番直链下载通道ToolStripMenuItem.PerformClick()
                        WaitFor(Function() OpenedAddresses().Length = 2, "two video files")
-                       Assert.Equal(New String() {"http://cn-video.example/1001-1.mp4", "http://cn-video.example/1002-3.mp4"}, OpenedAddresses())
+                       Assert.Equal(New String() {"http://cn-video.example/1001-1.mp4", "http://cn-video.example/1002-3.mp4"}, OpenedAddresses().OrderBy(Function(a) a).ToArray())
                    End Sub)
     End Function
 

@@ -253,9 +253,6 @@ Public Class PlayerTests
                        window.黑屏错误.PerformClick()
                        Assert.True(window.ContextMenuStrip1.Visible)
                        window.ContextMenuStrip1.Close()
-                       window.Button3.PerformClick()
-                       WaitFor(Function() window.WindowState = FormWindowState.Minimized, "the minimized window")
-                       window.WindowState = FormWindowState.Normal
                        window.Size = New Size(500, 300)
                        Assert.False(window.Button7.Visible)
                        Assert.False(window.Button8.Visible)
@@ -263,6 +260,8 @@ Public Class PlayerTests
                        Assert.True(window.Button7.Visible)
                        window.Button2.PerformClick()
                        WaitFor(Function() window.Bounds.Size = Screen.PrimaryScreen.Bounds.Size, "the maximized window")
+                       window.Button3.PerformClick()
+                       WaitFor(Function() window.WindowState = FormWindowState.Minimized, "the minimized window")
                        window.Button1.PerformClick()
                        Assert.True(window.IsDisposed)
                    End Sub)

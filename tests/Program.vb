@@ -33,12 +33,13 @@ Public Module Program
 
     ''' <summary>
     ''' Closes the program's windows, the home window last, once the tests are done, so that the
-    ''' program's run ends.
+    ''' program's run ends (a home window that a test has closed already is left alone).
     ''' </summary>
     Public Sub CloseWhenFinished(home As Form)
         ThreadPool.QueueUserWorkItem(
             Sub(state)
                 finished.WaitOne()
+                If home.IsDisposed Then Return
                 home.BeginInvoke(New MethodInvoker(
                     Sub()
                         For Each window In Application.OpenForms.Cast(Of Form)().Reverse().ToList()

@@ -89,8 +89,23 @@ Namespace Mono.WebKit
         Private current As IDocument
         Private WithEvents loader As System.Windows.Forms.Timer
 
+        ' The controls of the browsers made so far. At exit Mono finalizes those never disposed,
+        ' and by then it can no longer call their Shutdown through the proxy, so they are left
+        ' unfinalized: the process is ending anyway.
+        Private Shared ReadOnly controls As New List(Of WeakReference)
+
+        Shared Sub New()
+            AddHandler AppDomain.CurrentDomain.ProcessExit,
+                Sub(sender, e)
+                    For Each control In controls
+                        If control.IsAlive Then GC.SuppressFinalize(control.Target)
+                    Next
+                End Sub
+        End Sub
+
         Public Function Load(handle As IntPtr, width As Integer, height As Integer) As Boolean
             loader = New System.Windows.Forms.Timer With {.Interval = 1}
+            controls.Add(New WeakReference(System.Windows.Forms.Control.FromHandle(handle)))
             Return True
         End Function
 
