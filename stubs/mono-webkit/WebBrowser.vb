@@ -125,7 +125,6 @@ Namespace Mono.WebKit
         Public Sub Resize(width As Integer, height As Integer)
         End Sub
 
-
         Public ReadOnly Property Initialized As Boolean
             Get
                 Return True
@@ -136,7 +135,6 @@ Namespace Mono.WebKit
                 Return current
             End Get
         End Property
-        Public Property Offline As Boolean
         ' The proxy that forwards to this engine; it answers for INavigation too.
         Friend Self As INavigation
 
@@ -158,28 +156,10 @@ Namespace Mono.WebKit
                 Return index > 0
             End Get
         End Property
-        Public ReadOnly Property CanGoForward As Boolean
-            Get
-                Return index < history.Count - 1
-            End Get
-        End Property
-        Public ReadOnly Property HistoryCount As Integer
-            Get
-                Return history.Count
-            End Get
-        End Property
 
         Public Function Back() As Boolean
             If Not CanGoBack Then Return False
             index -= 1
-            pending = "load"
-            loader.Enabled = True
-            Return True
-        End Function
-
-        Public Function Forward() As Boolean
-            If Not CanGoForward Then Return False
-            index += 1
             pending = "load"
             loader.Enabled = True
             Return True
@@ -193,29 +173,16 @@ Namespace Mono.WebKit
             loader.Enabled = True
         End Sub
 
-        Public Sub Go(url As String, flags As LoadFlags)
-            Go(url)
-        End Sub
-
         ''' <summary>
         ''' Loads the current document again without raising any event, as Internet Explorer's
         ''' refresh does (Mono's WinForms also calls it whenever the control is shown or hidden).
         ''' </summary>
-        Public Sub Reload()
+        Public Sub Reload(opt As ReloadOption)
             If index >= 0 AndAlso pending Is Nothing Then
                 pending = "refresh"
                 loader.Enabled = True
             End If
         End Sub
-
-        Public Sub Reload(opt As ReloadOption)
-            Reload()
-        End Sub
-
-        Public Sub [Stop]()
-            loader.Enabled = False
-        End Sub
-
 
         ''' <summary>
         ''' A local path becomes a file: address, with its backslashes turned into slashes.
