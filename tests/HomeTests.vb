@@ -151,7 +151,12 @@ Public Class HomeTests
                        Home.pbox.Text = "2"
                        Home.新BToolStripMenuItem.PerformClick()
                        Assert.Equal("50022", Home.watchcidbox.Text)
-                       WaitFor(Function() Home.WebBrowser1.Url.ToString() = "http://static.hdslb.com/play.swf?aid=1002&page=2&as_wide=1", "the player address")
+                       WaitFor(Function() Home.WebBrowser1.Url.ToString() = "http://static.hdslb.com/play.swf?aid=1002&cid=50022&page=2&as_wide=1", "the player address")
+                       Home.cidbox.Text = "50023"
+                       Home.pbox.Text = "1"
+                       Home.新BToolStripMenuItem.PerformClick()
+                       Assert.Equal("50021", Home.watchcidbox.Text)
+                       WaitFor(Function() Home.WebBrowser1.Url.ToString() = "http://static.hdslb.com/play.swf?aid=1002&cid=50021&page=1&as_wide=1", "the player address for the looked-up cid")
                    End Sub)
     End Function
 

@@ -63,11 +63,20 @@ Public Class PlayerTests
     End Function
 
     <Fact>
-    Public Function DirectEntryPlaysTheTypedAddress() As Task
+    Public Function DirectEntryLeavesAnEmptyAddressAloneAndPlaysTheNextLink() As Task
         Return Run(Sub()
                        Dim before As Integer = Application.OpenForms.OfType(Of player)().Count()
                        Home.直接输入视频地址网址播放ToolStripMenuItem.PerformClick()
                        Dim entry = Opened(Of Dialog1)()
+                       entry.TextBox1.Text = ""
+                       entry.OK_Button.PerformClick()
+                       Pump(500)
+                       Assert.Equal("", Home.linkbox.Text)
+                       Assert.Equal("http://www.bilibili.com/", Home.WebBrowser1.Url.ToString())
+                       Assert.Equal(before, Application.OpenForms.OfType(Of player)().Count())
+                       Assert.Empty(Dialogs)
+                       Home.直接输入视频地址网址播放ToolStripMenuItem.PerformClick()
+                       entry = Opened(Of Dialog1)()
                        entry.TextBox1.Text = "http://www.bilibili.com/video/av1001/"
                        entry.OK_Button.PerformClick()
                        WaitFor(Function() Application.OpenForms.OfType(Of player)().Count() > before, "the player")
