@@ -5,13 +5,11 @@ Public Class Dialog1
     ''' </summary>
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Dim address As String = TextBox1.Text
-        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
         MetroForm.linkbox.Text = address
     End Sub
 
     Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
-        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub
 
