@@ -14,41 +14,46 @@ Partial Public Class MetroForm
     ''' part box is empty, page 1 is requested.
     ''' </summary>
     Private Sub 新BToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 新BToolStripMenuItem.Click
-        If avbox.Text = "" Then
-            Me.Hide()
-            ' MsgBox returns OK (1), which converts to True, so the form is always shown again
-            ' once the prompt is closed.
-            If MsgBox("请先输入AV号") Then
-                Me.Show()
+        Try
+            If avbox.Text = "" Then
+                Me.Hide()
+                ' MsgBox returns OK (1), which converts to True, so the form is always shown again
+                ' once the prompt is closed.
+                If MsgBox("请先输入AV号") Then
+                    Me.Show()
+                End If
+            ElseIf pbox.Text = "" Then
+                Dim client As System.Net.WebClient = New System.Net.WebClient()
+                ' Encoding.Default is the system ANSI code page. Only the digits of the id are kept,
+                ' so the page encoding does not change the result.
+                Dim reader As System.IO.StreamReader = New System.IO.StreamReader(client.OpenRead("http://www.bilibili.com/m/html5?aid=" + avbox.Text + "&page=1"), Encoding.Default)
+                Dim str As String = reader.ReadToEnd()
+                ' If nothing matches, Match.ToString() gives "", so watchcidbox ends up empty rather
+                ' than throwing an error.
+                Dim id As String = System.Text.RegularExpressions.Regex.Match(str, "http://comment.bilibili.com/[0-9]*.xml").ToString()
+                watchcidbox.Text = System.Text.RegularExpressions.Regex.Match(id, "[0-9]{1,99999999}").ToString()
+                reader.Close()
+
+
+            Else
+                Dim client As System.Net.WebClient = New System.Net.WebClient()
+
+
+                ' Same lookup as the page-1 branch, but it uses the part number the user typed.
+                Dim reader As System.IO.StreamReader = New System.IO.StreamReader(client.OpenRead("http://www.bilibili.com/m/html5?aid=" + avbox.Text + "&page=" + pbox.Text), Encoding.Default)
+
+                Dim str As String = reader.ReadToEnd()
+
+                Dim id As String = System.Text.RegularExpressions.Regex.Match(str, "http://comment.bilibili.com/[0-9]*.xml").ToString()
+
+                watchcidbox.Text = System.Text.RegularExpressions.Regex.Match(id, "[0-9]{1,99999999}").ToString()
+
+                reader.Close()
             End If
-        ElseIf pbox.Text = "" Then
-            Dim client As System.Net.WebClient = New System.Net.WebClient()
-            ' Encoding.Default is the system ANSI code page. Only the digits of the id are kept,
-            ' so the page encoding does not change the result.
-            Dim reader As System.IO.StreamReader = New System.IO.StreamReader(client.OpenRead("http://www.bilibili.com/m/html5?aid=" + avbox.Text + "&page=1"), Encoding.Default)
-            Dim str As String = reader.ReadToEnd()
-            ' If nothing matches, Match.ToString() gives "", so watchcidbox ends up empty rather
-            ' than throwing an error.
-            Dim id As String = System.Text.RegularExpressions.Regex.Match(str, "http://comment.bilibili.com/[0-9]*.xml").ToString()
-            watchcidbox.Text = System.Text.RegularExpressions.Regex.Match(id, "[0-9]{1,99999999}").ToString()
-            reader.Close()
-
-
-        Else
-            Dim client As System.Net.WebClient = New System.Net.WebClient()
-
-
-            ' Same lookup as the page-1 branch, but it uses the part number the user typed.
-            Dim reader As System.IO.StreamReader = New System.IO.StreamReader(client.OpenRead("http://www.bilibili.com/m/html5?aid=" + avbox.Text + "&page=" + pbox.Text), Encoding.Default)
-
-            Dim str As String = reader.ReadToEnd()
-
-            Dim id As String = System.Text.RegularExpressions.Regex.Match(str, "http://comment.bilibili.com/[0-9]*.xml").ToString()
-
-            watchcidbox.Text = System.Text.RegularExpressions.Regex.Match(id, "[0-9]{1,99999999}").ToString()
-
-            reader.Close()
-        End If
+        Catch
+            ' A failed page request, for example with no connection, ends here.
+            MsgBox("解析视频信息出错")
+        End Try
     End Sub
 
     Private Sub 无法搜索看专题和个人中心ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 无法搜索看专题和个人中心ToolStripMenuItem.Click

@@ -99,6 +99,7 @@ Partial Public Class player
         End If
         Dim g As Graphics = CreateGraphics()
         Dim d As String = g.DpiX.ToString()
+        g.Dispose()
         Dim set_DPI As Object
         set_DPI = CDbl(d) / 96
         If Me.Width < 600 * set_DPI Or Me.Height < 405 * set_DPI Then
@@ -108,7 +109,9 @@ Partial Public Class player
         Else
             Button8.Visible = True
             Button7.Visible = True
-            Button7.Text = "展开评论"
+            If GroupBox1.Visible = False Then
+                Button7.Text = "展开评论"
+            End If
         End If
 
     End Sub

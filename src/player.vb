@@ -142,8 +142,9 @@ Partial Public Class player
     在首页窗口访问UPToolStripMenuItem.Text = "用首页窗口进入UP主：" & upzhu.Text & " 的空间"
   End Sub
   Private Sub 在首页窗口访问UPToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 在首页窗口访问UPToolStripMenuItem.Click
-    ' If no uploader id was read, the user gets a message and no URL is built.
-    If upmid.Text = "" Then
+    ' If no uploader id was read, the user gets a message and no URL is built. A file without a mid
+    ' line leaves the scan its last line, "</info>", as for from and tag below.
+    If upmid.Text = "" Or upmid.Text = "</info>" Then
       MsgBox("额。。。客户端开小差没有获取到UP主账号")
     Else
       ' Toggling TopMost on and off brings MetroForm in front for the navigation without pinning

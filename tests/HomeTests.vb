@@ -140,6 +140,9 @@ Public Class HomeTests
                        Home.版权番直链下载通道ToolStripMenuItem.PerformClick()
                        WaitFor(Function() OpenedAddresses().Length = 2, "two video files")
                        Assert.Equal(New String() {"http://cn-video.example/1001-1.mp4", "http://cn-video.example/1002-3.mp4"}, OpenedAddresses().OrderBy(Function(a) a).ToArray())
+                       Home.avbox.Text = "9999"
+                       Home.版权番直链下载通道ToolStripMenuItem.PerformClick()
+                       Assert.Equal("解析视频信息出错", Dialogs.Last())
                    End Sub)
     End Function
 
@@ -157,6 +160,9 @@ Public Class HomeTests
                        Home.新BToolStripMenuItem.PerformClick()
                        Assert.Equal("50021", Home.watchcidbox.Text)
                        WaitFor(Function() Home.WebBrowser1.Url.ToString() = "http://static.hdslb.com/play.swf?aid=1002&cid=50021&page=1&as_wide=1", "the player address for the looked-up cid")
+                       Home.avbox.Text = "9999"
+                       Home.新BToolStripMenuItem.PerformClick()
+                       Assert.Equal(New String() {"解析视频信息出错"}, Dialogs.ToArray())
                    End Sub)
     End Function
 

@@ -33,8 +33,14 @@ Public Class PlayerTests
     <InlineData("http://www.bilibili.tv/video/av1001", "1001", "", "50011")>
     Public Function EachLinkShapeOpensAPlayerForItsVideoAndPage(link As String, aid As String, p As String, cid As String) As Task
         Return Run(Sub()
-                       Home.pbox.Text = ""
+                       Home.avbox.Text = "1002"
+                       Home.pbox.Text = "2"
+                       Dim lookups As Integer = 0
+                       Dim count As EventHandler = Sub(sender, e) lookups += 1
+                       AddHandler Home.apiurl.TextChanged, count
                        Dim window = Play(link)
+                       RemoveHandler Home.apiurl.TextChanged, count
+                       Assert.Equal(1, lookups)
                        Assert.Equal(aid, window.aid.Text)
                        Assert.Equal(p, window.p.Text)
                        Assert.Equal(cid, window.cidinfo.Text)
