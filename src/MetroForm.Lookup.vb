@@ -171,9 +171,9 @@ REITRY:
             reader20.Close()
             reader22.Close()
         Catch
-            ' DialogResult.No is 7. Choosing No gives up and continues with whatever the vip
-            ' values hold; choosing Yes re-reads the document.
-            If MessageBox.Show("初始化播放器出错(建议多次重试)" + vbCrLf + "是否重试？", "", MessageBoxButtons.YesNo) = 7 Then
+            ' Choosing No gives up and continues with whatever the vip values hold; choosing Yes
+            ' re-reads the document.
+            If MessageBox.Show("初始化播放器出错(建议多次重试)" + vbCrLf + "是否重试？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                 cancel = True
             Else
                 GoTo REITRY
@@ -258,7 +258,7 @@ REITRY:
                         If vip6 = "-503" Then
                             ' Choosing No steps WebBrowser1 back two pages. Choosing Yes opens the
                             ' player anyway with the values found so far.
-                            If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = 7 Then
+                            If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
                                 WebBrowser1.GoBack()
@@ -270,7 +270,7 @@ REITRY:
                             End If
                         End If
                         If vip6 = "-500" Then
-                            If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = 7 Then
+                            If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
                                 WebBrowser1.GoBack()
@@ -284,7 +284,7 @@ REITRY:
                         If vip6 = "-404" Or vip6 = "-403" Then
                             ' Choosing Yes opens Form7 with the cid and title from the second API.
                             ' These may be "null" and the placeholder if that lookup failed.
-                            If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = 7 Then
+                            If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
                                 WebBrowser1.GoBack()
@@ -307,7 +307,7 @@ REITRY:
                 Else
                     If vip6 = "-503" Or vip6 = "-500" Or vip6 = "-404" Or vip6 = "-403" Then
                         If vip6 = "-503" Then
-                            If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = 7 Then
+                            If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
 
                                 WebBrowser1.GoBack()
@@ -323,7 +323,7 @@ REITRY:
                             End If
                         End If
                         If vip6 = "-500" Then
-                            If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = 7 Then
+                            If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
                                 WebBrowser1.GoBack()
@@ -336,7 +336,7 @@ REITRY:
                             End If
                         End If
                         If vip6 = "-404" Or vip6 = "-403" Then
-                            If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = 7 Then
+                            If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
                                 WebBrowser1.GoBack()
@@ -362,7 +362,7 @@ REITRY:
             Else
                 If vip6 = "-503" Or vip6 = "-500" Or vip6 = "-404" Or vip6 = "-403" Then
                     If vip6 = "-503" Then
-                        If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = 7 Then
+                        If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                             cancel = True
 
                             WebBrowser1.GoBack()
@@ -376,7 +376,7 @@ REITRY:
                         End If
                     End If
                     If vip6 = "-500" Then
-                        If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = 7 Then
+                        If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                             cancel = True
                             WebBrowser1.GoBack()
                             WebBrowser1.GoBack()
@@ -390,7 +390,7 @@ REITRY:
                         End If
                     End If
                     If vip6 = "-404" Or vip6 = "-403" Then
-                        If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = 7 Then
+                        If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                             cancel = True
                             WebBrowser1.GoBack()
                             WebBrowser1.GoBack()
@@ -433,7 +433,7 @@ REITRY:
 
                     If vipip = "-503" Or vipip = "-500" Or vipip = "-404" Or vipip = "-403" Then
                         If vipip = "-503" Then
-                            If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = 7 Then
+                            If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
                                 WebBrowser1.GoBack()
@@ -445,7 +445,7 @@ REITRY:
                             End If
                         End If
                         If vipip = "-500" Then
-                            If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = 7 Then
+                            If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
                                 WebBrowser1.GoBack()
@@ -459,7 +459,7 @@ REITRY:
                         ' In this branch WebBrowser1 stays on its current page after Form7 opens;
                         ' the matching branches elsewhere step it back two pages.
                         If vipip = "-404" Or vipip = "-403" Then
-                            If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = 7 Then
+                            If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
                                 WebBrowser1.GoBack()
@@ -480,7 +480,7 @@ REITRY:
                 Else
                     If vipip = "-503" Or vipip = "-500" Or vipip = "-404" Or vipip = "-403" Then
                         If vipip = "-503" Then
-                            If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = 7 Then
+                            If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
 
                                 WebBrowser1.GoBack()
@@ -494,7 +494,7 @@ REITRY:
                             End If
                         End If
                         If vipip = "-500" Then
-                            If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = 7 Then
+                            If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
                                 WebBrowser1.GoBack()
@@ -507,7 +507,7 @@ REITRY:
                             End If
                         End If
                         If vipip = "-404" Or vipip = "-403" Then
-                            If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = 7 Then
+                            If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
                                 WebBrowser1.GoBack()
@@ -533,7 +533,7 @@ REITRY:
             Else
                 If vipip = "-503" Or vipip = "-500" Or vipip = "-404" Or vipip = "-403" Then
                     If vipip = "-503" Then
-                        If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = 7 Then
+                        If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                             cancel = True
 
                             WebBrowser1.GoBack()
@@ -547,7 +547,7 @@ REITRY:
                         End If
                     End If
                     If vipip = "-500" Then
-                        If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = 7 Then
+                        If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                             cancel = True
                             WebBrowser1.GoBack()
                             WebBrowser1.GoBack()
@@ -560,7 +560,7 @@ REITRY:
                         End If
                     End If
                     If vipip = "-404" Or vipip = "-403" Then
-                        If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = 7 Then
+                        If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                             cancel = True
                             WebBrowser1.GoBack()
                             WebBrowser1.GoBack()
