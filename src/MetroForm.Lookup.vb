@@ -163,10 +163,10 @@ REITRY:
             ' vip2 and vip4 come from the raw-XML patterns, and vip3 and vip5 come from the
             ' highlighted-view patterns. Usually only one pair is non-empty, and that decides
             ' which branch below is used.
-            vip2 = (System.Text.RegularExpressions.Regex.Match(id22, "[0-9]{1,99999999}").ToString())
-            vip3 = (System.Text.RegularExpressions.Regex.Match(id20, "[0-9]{1,99999999}").ToString())
-            vip4 = (System.Text.RegularExpressions.Regex.Match(id23, "[0-9]{1,99999999}").ToString())
-            vip5 = (System.Text.RegularExpressions.Regex.Match(id21, "[0-9]{1,99999999}").ToString())
+            vip2 = System.Text.RegularExpressions.Regex.Match(id22, "[0-9]{1,99999999}").ToString()
+            vip3 = System.Text.RegularExpressions.Regex.Match(id20, "[0-9]{1,99999999}").ToString()
+            vip4 = System.Text.RegularExpressions.Regex.Match(id23, "[0-9]{1,99999999}").ToString()
+            vip5 = System.Text.RegularExpressions.Regex.Match(id21, "[0-9]{1,99999999}").ToString()
 
             reader20.Close()
             reader22.Close()
@@ -197,7 +197,7 @@ REITRY:
         ' read from this file.
         My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\api.xml", output, False)
 
-        apitemp.Text = output.ToString
+        apitemp.Text = output
         ' When Internet Explorer displays XML, DocumentText starts with "<HTML>". In that case the
         ' body's InnerText holds the readable XML, and it replaces the file contents.
         If apitemp.Text.StartsWith("<HTML>") Then

@@ -481,10 +481,6 @@ end13:
             If upzhu.Text = "搬" Then
                 If InStr(video.Text, "正版") > 0 Then
                     If MetroForm.country.Text = "中国" Then
-                        Dim 文件存在 As Boolean
-                        Dim Path As Object
-                        Path = Application.StartupPath & "/tempbq.html"
-                        文件存在 = My.Computer.FileSystem.FileExists(Path)
                         My.Computer.FileSystem.WriteAllText(Application.StartupPath & "/tempbq.html", html1.Text & cid.Text & html2.Text & "cb" & html3.Text, False, System.Text.Encoding.Default)
                         WebBrowser1.Navigate(Application.StartupPath & "/tempbq.html")
                         Me.Text = ("『承包播放器』 " & video.Text)
@@ -523,10 +519,6 @@ end13:
             from.Text = "腾讯"
         End If
         If from.Text = "mletv" Then
-            Dim 文件存在 As Boolean
-            Dim Path As Object
-            Path = Application.StartupPath & "/tempbq.html"
-            文件存在 = My.Computer.FileSystem.FileExists(Path)
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "/tempbq.html", html1.Text & cid.Text & html2.Text & play.Text & html3.Text, False, System.Text.Encoding.Default)
             WebBrowser1.Navigate(Application.StartupPath & "/tempbq.html")
             Me.Text = ("" & video.Text)
@@ -537,7 +529,6 @@ end13:
             If upzhu.Text = "搬" Then
                 mletv.Visible = True
 
-                文件存在 = My.Computer.FileSystem.FileExists(Path)
                 My.Computer.FileSystem.WriteAllText(Application.StartupPath & "/tempbq.html", html1.Text & cid.Text & html2.Text & play.Text & html3.Text, False, System.Text.Encoding.Default)
                 WebBrowser1.Navigate(Application.StartupPath & "/tempbq.html")
                 Me.Text = ("『智能修复』 " & video.Text)
@@ -549,10 +540,6 @@ end13:
 
 
         If from.Text = "iqiyi" Then
-            Dim 文件存在 As Boolean
-            Dim Path As Object
-            Path = Application.StartupPath & "/tempbq.html"
-            文件存在 = My.Computer.FileSystem.FileExists(Path)
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "/tempbq.html", html1.Text & cid.Text & html2.Text & play.Text & html3.Text, False, System.Text.Encoding.Default)
             WebBrowser1.Navigate(Application.StartupPath & "/tempbq.html")
             Me.Text = ("『海外源』 " & video.Text)
@@ -576,10 +563,6 @@ end13:
                 If upzhu.Text = "搬" Then
                     If InStr(video.Text, "正版") > 0 Then
                         If MetroForm.country.Text = "中国" Then
-                            Dim 文件存在 As Boolean
-                            Dim Path As Object
-                            Path = Application.StartupPath & "/tempbq.html"
-                            文件存在 = My.Computer.FileSystem.FileExists(Path)
                             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "/tempbq.html", html1.Text & cid.Text & html2.Text & "cb" & html3.Text, False, System.Text.Encoding.Default)
                             WebBrowser1.Navigate(Application.StartupPath & "/tempbq.html")
                             Me.Text = ("『承包播放器』 " & video.Text)

@@ -420,8 +420,6 @@ lb11:
       If upzhu.Text = "搬" Then
         If InStr(video.Text, "正版") > 0 Then
           If MetroForm.country.Text = "中国" Then
-            Dim appPath As String = (Application.StartupPath & "/tempbq.html")
-            Dim pathExists As Boolean = My.Computer.FileSystem.FileExists(appPath)
             ' The page is the hidden template pieces html1..html3 with the id and player name
             ' between them. It is written in Encoding.Default, the system ANSI code page, and
             ' overwritten rather than appended.
@@ -458,8 +456,6 @@ lb11:
     End If
 
     If from.Text = "mletv" Then
-      Dim appPath As String = (Application.StartupPath & "/tempbq.html")
-      Dim pathExists As Boolean = My.Computer.FileSystem.FileExists(appPath)
       My.Computer.FileSystem.WriteAllText(Application.StartupPath & "/tempbq.html", html1.Text & cidinfo.Text & html2.Text & play.Text & html3.Text, False, System.Text.Encoding.Default)
       WebBrowser1.Navigate(Application.StartupPath & "/tempbq.html")
       Me.Text = "" & video.Text
@@ -470,8 +466,6 @@ lb11:
       End If
     End If
     If from.Text = "iqiyi" Then
-      Dim appPath As String = (Application.StartupPath & "/tempbq.html")
-      Dim pathExists As Boolean = My.Computer.FileSystem.FileExists(appPath)
       My.Computer.FileSystem.WriteAllText(Application.StartupPath & "/tempbq.html", html1.Text & cidinfo.Text & html2.Text & play.Text & html3.Text, False, System.Text.Encoding.Default)
       WebBrowser1.Navigate(Application.StartupPath & "/tempbq.html")
       Me.Text = "『海外源』 " & video.Text
@@ -494,8 +488,6 @@ lb11:
         If upzhu.Text = "搬" Then
           If InStr(video.Text, "正版") > 0 Then
             If MetroForm.country.Text = "中国" Then
-              Dim appPath As String = (Application.StartupPath & "/tempbq.html")
-              Dim pathExists As Boolean = My.Computer.FileSystem.FileExists(appPath)
               My.Computer.FileSystem.WriteAllText(Application.StartupPath & "/tempbq.html", html1.Text & cid.Text & html2.Text & "cb" & html3.Text, False, System.Text.Encoding.Default)
               WebBrowser1.Navigate(Application.StartupPath & "/tempbq.html")
               Me.Text = "『承包播放器』 " & video.Text
@@ -524,8 +516,6 @@ lb11:
     Timer3.Enabled = True
   End Sub
   Private Sub 切换到承包播放器BiliBiliToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 切换到承包播放器BiliBiliToolStripMenuItem.Click
-    Dim appPath As String = (Application.StartupPath & "/temp.html")
-    Dim pathExists As Boolean = My.Computer.FileSystem.FileExists(appPath)
     ' This overwrites temp.html with the 承包 player, built from cidinfo with "cb" in the player
     ' slot.
     My.Computer.FileSystem.WriteAllText(Application.StartupPath & "/temp.html", html1.Text & cidinfo.Text & html2.Text & "cb" & html3.Text, False, System.Text.Encoding.Default)
@@ -535,8 +525,7 @@ lb11:
   End Sub
   Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles Button4.Click, 去BiliBiliToolStripMenuItem.Click
     If aid.Text = "" Then
-      If MsgBox("额。。。客户端开小差没有获取到AV号") <> CType(vbEmpty, MsgBoxResult) Then
-      End If
+      MsgBox("额。。。客户端开小差没有获取到AV号")
     Else
       ' The video page opens in the default browser through the shell, not in WebBrowser1.
       Process.Start("http://www.bilibili.com/video/av" & aid.Text)
