@@ -90,7 +90,7 @@ Partial Public Class MetroForm
     ''' </summary>
     Private Sub WebBrowser2_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs) Handles WebBrowser2.DocumentCompleted
         Dim cancel
-        Dim vip
+        Dim fallbackCid
         Dim title
         Try
 
@@ -107,7 +107,7 @@ Partial Public Class MetroForm
             Dim id3 As String = System.Text.RegularExpressions.Regex.Match(str3, "cid&quot;:[0-9]*}").ToString()
 
 
-            vip = System.Text.RegularExpressions.Regex.Match(id3, "[0-9]{1,99999999}").ToString()
+            fallbackCid = System.Text.RegularExpressions.Regex.Match(id3, "[0-9]{1,99999999}").ToString()
 
             Dim client4 As System.Net.WebClient = New System.Net.WebClient()
 
@@ -126,17 +126,17 @@ Partial Public Class MetroForm
             reader3.Close()
             reader4.Close()
         Catch
-            vip = "null"
+            fallbackCid = "null"
             title = "正在使用 BiliPlayer V2 测试版"
         End Try
 
 
-        Dim vip2
-        Dim vip3
-        Dim vip4
-        Dim vip5
+        Dim xmlCid
+        Dim viewCid
+        Dim xmlPages
+        Dim viewPages
 ' The Catch below jumps back here when the user chooses to retry. The loop has no retry limit.
-REITRY:
+RETRY:
         Try
             Dim reader20 As New System.IO.StreamReader(webbrowser2.DocumentStream)
             Dim str20 As String = reader20.ReadToEnd()
@@ -160,23 +160,23 @@ REITRY:
 
             Dim id23 As String = System.Text.RegularExpressions.Regex.Match(str22, "pages>[0-9]*</pages").ToString()
 
-            ' vip2 and vip4 come from the raw-XML patterns, and vip3 and vip5 come from the
-            ' highlighted-view patterns. Usually only one pair is non-empty, and that decides
+            ' xmlCid and xmlPages come from the raw-XML patterns, and viewCid and viewPages come from
+            ' the highlighted-view patterns. Usually only one pair is non-empty, and that decides
             ' which branch below is used.
-            vip2 = System.Text.RegularExpressions.Regex.Match(id22, "[0-9]{1,99999999}").ToString()
-            vip3 = System.Text.RegularExpressions.Regex.Match(id20, "[0-9]{1,99999999}").ToString()
-            vip4 = System.Text.RegularExpressions.Regex.Match(id23, "[0-9]{1,99999999}").ToString()
-            vip5 = System.Text.RegularExpressions.Regex.Match(id21, "[0-9]{1,99999999}").ToString()
+            xmlCid = System.Text.RegularExpressions.Regex.Match(id22, "[0-9]{1,99999999}").ToString()
+            viewCid = System.Text.RegularExpressions.Regex.Match(id20, "[0-9]{1,99999999}").ToString()
+            xmlPages = System.Text.RegularExpressions.Regex.Match(id23, "[0-9]{1,99999999}").ToString()
+            viewPages = System.Text.RegularExpressions.Regex.Match(id21, "[0-9]{1,99999999}").ToString()
 
             reader20.Close()
             reader22.Close()
         Catch
-            ' Choosing No gives up and continues with whatever the vip values hold; choosing Yes
-            ' re-reads the document.
+            ' Choosing No gives up and continues with whatever the cids and page counts hold;
+            ' choosing Yes re-reads the document.
             If MessageBox.Show("初始化播放器出错(建议多次重试)" + vbCrLf + "是否重试？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                 cancel = True
             Else
-                GoTo REITRY
+                GoTo RETRY
             End If
         End Try
 
@@ -212,50 +212,50 @@ REITRY:
             apitemp.Text = output
 
 
-            Dim reader1_0010203 As IO.StreamReader
+            Dim codeReader As IO.StreamReader
             ' A local path passed to WebRequest.Create is read as a file URI, so this reads back
             ' the api.xml just saved.
-            Dim stream11 As IO.Stream = System.Net.WebRequest.Create(Application.StartupPath() + "\api.xml").GetResponse.GetResponseStream
-            reader1_0010203 = New IO.StreamReader(stream11, Encoding.UTF8)
-            Dim vip6 As String = Nothing
+            Dim codeStream As IO.Stream = System.Net.WebRequest.Create(Application.StartupPath() + "\api.xml").GetResponse.GetResponseStream
+            codeReader = New IO.StreamReader(codeStream, Encoding.UTF8)
+            Dim code As String = Nothing
             ' Only a line of the form <code>-503</code> on its own is recognised, giving "-503".
-            ' If no such line exists, vip6 keeps the last line read, or Nothing for an empty file.
+            ' If no such line exists, code keeps the last line read, or Nothing for an empty file.
             ' Neither matches an error code, so playback goes ahead.
-            Do Until reader1_0010203.EndOfStream
-                vip6 = reader1_0010203.ReadLine.Trim
-                If vip6.StartsWith("<code>") Then
-                    vip6 = vip6.Replace("<code>", "").Replace("</code>", "")
+            Do Until codeReader.EndOfStream
+                code = codeReader.ReadLine.Trim
+                If code.StartsWith("<code>") Then
+                    code = code.Replace("<code>", "").Replace("</code>", "")
                     Exit Do
                 End If
             Loop
-            reader1_0010203.Close()
-            stream11.Close()
+            codeReader.Close()
+            codeStream.Close()
 
 
             Dim reader1 As IO.StreamReader
             Dim stream1 As IO.Stream = System.Net.WebRequest.Create(Application.StartupPath() + "\api.xml").GetResponse.GetResponseStream
             reader1 = New IO.StreamReader(stream1, Encoding.UTF8)
             Do Until reader1.EndOfStream
-                Dim vipip
-                vipip = reader1.ReadLine.Trim
-                If vipip.StartsWith("<error>") Then
-                    vipip = vipip.Replace("<error>", "").Replace("</error>", "")
+                Dim errorText
+                errorText = reader1.ReadLine.Trim
+                If errorText.StartsWith("<error>") Then
+                    errorText = errorText.Replace("<error>", "").Replace("</error>", "")
                     Exit Do
                 End If
             Loop
             reader1.Close()
             stream1.Close()
 
-            ' The cid from the highlighted view (vip3) takes priority, then the raw-XML cid
-            ' (vip2). If both are empty, the literal "</info>" is passed as the cid.
-            If vip3 = "" Then
-                If vip2 = "" Then
+            ' The cid from the highlighted view (viewCid) takes priority, then the raw-XML cid
+            ' (xmlCid). If both are empty, the literal "</info>" is passed as the cid.
+            If viewCid = "" Then
+                If xmlCid = "" Then
 
                     ' The codes are -503 for rate limiting, -500 for the server refusing, and -404
                     ' or -403 for a missing or unapproved video. Each code matches only one inner
                     ' If, so at most one dialog appears.
-                    If vip6 = "-503" Or vip6 = "-500" Or vip6 = "-404" Or vip6 = "-403" Then
-                        If vip6 = "-503" Then
+                    If code = "-503" Or code = "-500" Or code = "-404" Or code = "-403" Then
+                        If code = "-503" Then
                             ' Choosing No steps WebBrowser1 back two pages. Choosing Yes opens the
                             ' player anyway with the values found so far.
                             If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
@@ -269,7 +269,7 @@ REITRY:
                                 Form3.p.Text = pbox.Text
                             End If
                         End If
-                        If vip6 = "-500" Then
+                        If code = "-500" Then
                             If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
@@ -281,7 +281,7 @@ REITRY:
                                 Form3.p.Text = pbox.Text
                             End If
                         End If
-                        If vip6 = "-404" Or vip6 = "-403" Then
+                        If code = "-404" Or code = "-403" Then
                             ' Choosing Yes opens Form7 with the cid and title from the second API.
                             ' These may be "null" and the placeholder if that lookup failed.
                             If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
@@ -290,7 +290,7 @@ REITRY:
                                 WebBrowser1.GoBack()
                             Else
                                 Dim Form7 = New Form7
-                                Form7.cid.Text = vip
+                                Form7.cid.Text = fallbackCid
 
                                 Form7.Label1.Text = title
                                 Form7.Show()
@@ -305,8 +305,8 @@ REITRY:
                         Form3.p.Text = pbox.Text
                     End If
                 Else
-                    If vip6 = "-503" Or vip6 = "-500" Or vip6 = "-404" Or vip6 = "-403" Then
-                        If vip6 = "-503" Then
+                    If code = "-503" Or code = "-500" Or code = "-404" Or code = "-403" Then
+                        If code = "-503" Then
                             If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
 
@@ -314,35 +314,36 @@ REITRY:
                                 WebBrowser1.GoBack()
                             Else
                                 Form3.Show()
-                                Form3.cid.Text = vip2
+                                Form3.cid.Text = xmlCid
                                 ' The page count is passed from the same form of the document that
-                                ' supplied the cid, so vip2 pairs with vip4 and vip3 with vip5.
-                                Form3.hallpages.Text = vip4
+                                ' supplied the cid, so xmlCid pairs with xmlPages and viewCid with
+                                ' viewPages.
+                                Form3.hallpages.Text = xmlPages
                                 Form3.aid.Text = avbox.Text
                                 Form3.p.Text = pbox.Text
                             End If
                         End If
-                        If vip6 = "-500" Then
+                        If code = "-500" Then
                             If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
                                 WebBrowser1.GoBack()
                             Else
                                 Form3.Show()
-                                Form3.cid.Text = vip2
-                                Form3.hallpages.Text = vip4
+                                Form3.cid.Text = xmlCid
+                                Form3.hallpages.Text = xmlPages
                                 Form3.aid.Text = avbox.Text
                                 Form3.p.Text = pbox.Text
                             End If
                         End If
-                        If vip6 = "-404" Or vip6 = "-403" Then
+                        If code = "-404" Or code = "-403" Then
                             If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
                                 WebBrowser1.GoBack()
                             Else
                                 Dim Form7 = New Form7
-                                Form7.cid.Text = vip
+                                Form7.cid.Text = fallbackCid
 
                                 Form7.Label1.Text = title
                                 Form7.Show()
@@ -353,15 +354,15 @@ REITRY:
 
                     Else
                         Form3.Show()
-                        Form3.cid.Text = vip2
-                        Form3.hallpages.Text = vip4
+                        Form3.cid.Text = xmlCid
+                        Form3.hallpages.Text = xmlPages
                         Form3.aid.Text = avbox.Text
                         Form3.p.Text = pbox.Text
                     End If
                 End If
             Else
-                If vip6 = "-503" Or vip6 = "-500" Or vip6 = "-404" Or vip6 = "-403" Then
-                    If vip6 = "-503" Then
+                If code = "-503" Or code = "-500" Or code = "-404" Or code = "-403" Then
+                    If code = "-503" Then
                         If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                             cancel = True
 
@@ -369,34 +370,34 @@ REITRY:
                             WebBrowser1.GoBack()
                         Else
                             Form3.Show()
-                            Form3.cid.Text = vip3
-                            Form3.hallpages.Text = vip5
+                            Form3.cid.Text = viewCid
+                            Form3.hallpages.Text = viewPages
                             Form3.aid.Text = avbox.Text
                             Form3.p.Text = pbox.Text
                         End If
                     End If
-                    If vip6 = "-500" Then
+                    If code = "-500" Then
                         If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                             cancel = True
                             WebBrowser1.GoBack()
                             WebBrowser1.GoBack()
                         Else
                             Form3.Show()
-                            Form3.cid.Text = vip3
-                            Form3.hallpages.Text = vip5
+                            Form3.cid.Text = viewCid
+                            Form3.hallpages.Text = viewPages
 
                             Form3.aid.Text = avbox.Text
                             Form3.p.Text = pbox.Text
                         End If
                     End If
-                    If vip6 = "-404" Or vip6 = "-403" Then
+                    If code = "-404" Or code = "-403" Then
                         If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                             cancel = True
                             WebBrowser1.GoBack()
                             WebBrowser1.GoBack()
                         Else
                             Dim Form7 = New Form7
-                            Form7.cid.Text = vip
+                            Form7.cid.Text = fallbackCid
 
                             Form7.Label1.Text = title
                             Form7.Show()
@@ -406,33 +407,33 @@ REITRY:
                     End If
                 Else
                     Form3.Show()
-                    Form3.cid.Text = vip3
-                    Form3.hallpages.Text = vip5
+                    Form3.cid.Text = viewCid
+                    Form3.hallpages.Text = viewPages
                     Form3.aid.Text = avbox.Text
                     Form3.p.Text = pbox.Text
                 End If
             End If
         Else
             ' The document was not wrapped in HTML, so api.xml already holds what DocumentText
-            ' returned. The same decision tree follows, using vipip as the code.
+            ' returned. The same decision tree follows, with the code read from that file.
             Dim reader1 As IO.StreamReader
             Dim stream1 As IO.Stream = System.Net.WebRequest.Create(Application.StartupPath() + "\api.xml").GetResponse.GetResponseStream
             reader1 = New IO.StreamReader(stream1, Encoding.UTF8)
-            Dim vipip As String = Nothing
+            Dim code As String = Nothing
             Do Until reader1.EndOfStream
-                vipip = reader1.ReadLine.Trim
-                If vipip.StartsWith("<code>") Then
-                    vipip = vipip.Replace("<code>", "").Replace("</code>", "")
+                code = reader1.ReadLine.Trim
+                If code.StartsWith("<code>") Then
+                    code = code.Replace("<code>", "").Replace("</code>", "")
                     Exit Do
                 End If
             Loop
             reader1.Close()
             stream1.Close()
-            If vip3 = "" Then
-                If vip2 = "" Then
+            If viewCid = "" Then
+                If xmlCid = "" Then
 
-                    If vipip = "-503" Or vipip = "-500" Or vipip = "-404" Or vipip = "-403" Then
-                        If vipip = "-503" Then
+                    If code = "-503" Or code = "-500" Or code = "-404" Or code = "-403" Then
+                        If code = "-503" Then
                             If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
@@ -444,7 +445,7 @@ REITRY:
                                 Form3.p.Text = pbox.Text
                             End If
                         End If
-                        If vipip = "-500" Then
+                        If code = "-500" Then
                             If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
@@ -458,14 +459,14 @@ REITRY:
                         End If
                         ' In this branch WebBrowser1 stays on its current page after Form7 opens;
                         ' the matching branches elsewhere step it back two pages.
-                        If vipip = "-404" Or vipip = "-403" Then
+                        If code = "-404" Or code = "-403" Then
                             If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
                                 WebBrowser1.GoBack()
                             Else
                                 Dim Form7 = New Form7
-                                Form7.cid.Text = vip
+                                Form7.cid.Text = fallbackCid
 
                                 Form7.Label1.Text = title
                                 Form7.Show()
@@ -478,8 +479,8 @@ REITRY:
                         Form3.p.Text = pbox.Text
                     End If
                 Else
-                    If vipip = "-503" Or vipip = "-500" Or vipip = "-404" Or vipip = "-403" Then
-                        If vipip = "-503" Then
+                    If code = "-503" Or code = "-500" Or code = "-404" Or code = "-403" Then
+                        If code = "-503" Then
                             If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
 
@@ -487,33 +488,33 @@ REITRY:
                                 WebBrowser1.GoBack()
                             Else
                                 Form3.Show()
-                                Form3.cid.Text = vip2
-                                Form3.hallpages.Text = vip4
+                                Form3.cid.Text = xmlCid
+                                Form3.hallpages.Text = xmlPages
                                 Form3.aid.Text = avbox.Text
                                 Form3.p.Text = pbox.Text
                             End If
                         End If
-                        If vipip = "-500" Then
+                        If code = "-500" Then
                             If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
                                 WebBrowser1.GoBack()
                             Else
                                 Form3.Show()
-                                Form3.cid.Text = vip2
-                                Form3.hallpages.Text = vip4
+                                Form3.cid.Text = xmlCid
+                                Form3.hallpages.Text = xmlPages
                                 Form3.aid.Text = avbox.Text
                                 Form3.p.Text = pbox.Text
                             End If
                         End If
-                        If vipip = "-404" Or vipip = "-403" Then
+                        If code = "-404" Or code = "-403" Then
                             If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                                 cancel = True
                                 WebBrowser1.GoBack()
                                 WebBrowser1.GoBack()
                             Else
                                 Dim Form7 = New Form7
-                                Form7.cid.Text = vip
+                                Form7.cid.Text = fallbackCid
 
                                 Form7.Label1.Text = title
                                 Form7.Show()
@@ -524,15 +525,15 @@ REITRY:
 
                     Else
                         Form3.Show()
-                        Form3.cid.Text = vip2
-                        Form3.hallpages.Text = vip4
+                        Form3.cid.Text = xmlCid
+                        Form3.hallpages.Text = xmlPages
                         Form3.aid.Text = avbox.Text
                         Form3.p.Text = pbox.Text
                     End If
                 End If
             Else
-                If vipip = "-503" Or vipip = "-500" Or vipip = "-404" Or vipip = "-403" Then
-                    If vipip = "-503" Then
+                If code = "-503" Or code = "-500" Or code = "-404" Or code = "-403" Then
+                    If code = "-503" Then
                         If MessageBox.Show("解析速度过快，接口被禁用大约1小时，可以尝试断网重新获取IP" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                             cancel = True
 
@@ -540,33 +541,33 @@ REITRY:
                             WebBrowser1.GoBack()
                         Else
                             Form3.Show()
-                            Form3.cid.Text = vip3
-                            Form3.hallpages.Text = vip5
+                            Form3.cid.Text = viewCid
+                            Form3.hallpages.Text = viewPages
                             Form3.aid.Text = avbox.Text
                             Form3.p.Text = pbox.Text
                         End If
                     End If
-                    If vipip = "-500" Then
+                    If code = "-500" Then
                         If MessageBox.Show("解析服务器拒绝请求（通常为主站问题）" + vbCrLf + "是否强制播放？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                             cancel = True
                             WebBrowser1.GoBack()
                             WebBrowser1.GoBack()
                         Else
                             Form3.Show()
-                            Form3.cid.Text = vip3
-                            Form3.hallpages.Text = vip5
+                            Form3.cid.Text = viewCid
+                            Form3.hallpages.Text = viewPages
                             Form3.aid.Text = avbox.Text
                             Form3.p.Text = pbox.Text
                         End If
                     End If
-                    If vipip = "-404" Or vipip = "-403" Then
+                    If code = "-404" Or code = "-403" Then
                         If MessageBox.Show("该视频不存在或被删除、未审核 (可能需要登陆账号)" + vbCrLf + "是否尝试破解？", "", MessageBoxButtons.YesNo) = DialogResult.No Then
                             cancel = True
                             WebBrowser1.GoBack()
                             WebBrowser1.GoBack()
                         Else
                             Dim Form7 = New Form7
-                            Form7.cid.Text = vip
+                            Form7.cid.Text = fallbackCid
 
                             Form7.Label1.Text = title
                             Form7.Show()
@@ -576,8 +577,8 @@ REITRY:
                     End If
                 Else
                     Form3.Show()
-                    Form3.cid.Text = vip3
-                    Form3.hallpages.Text = vip5
+                    Form3.cid.Text = viewCid
+                    Form3.hallpages.Text = viewPages
                     Form3.aid.Text = avbox.Text
                     Form3.p.Text = pbox.Text
                 End If

@@ -29,8 +29,8 @@ Partial Public Class player
             Application.DoEvents()
             Dim wc As New System.Net.WebClient()
             Dim sr As New StreamReader(wc.OpenRead("http://api.videoparser.example/view.php?type=xml&url=1&fav=0&page=" & p.Text & "&id=" & aid.Text), System.Text.Encoding.Default)
-            Dim cid As String = sr.ReadToEnd()
-            WebBrowser2.Navigate(cid)
+            Dim infoUrl As String = sr.ReadToEnd()
+            WebBrowser2.Navigate(infoUrl)
             sr.Close()
             Timer2.Enabled = True
         Catch
@@ -49,8 +49,8 @@ Partial Public Class player
             Application.DoEvents()
             Dim wc As New System.Net.WebClient()
             Dim sr As New StreamReader(wc.OpenRead("http://api.videoparser.example/view.php?type=xml&url=1&fav=0&page=" & p.Text & "&id=" & aid.Text), System.Text.Encoding.Default)
-            Dim cid As String = sr.ReadToEnd()
-            WebBrowser2.Navigate(cid)
+            Dim infoUrl As String = sr.ReadToEnd()
+            WebBrowser2.Navigate(infoUrl)
             sr.Close()
             Timer2.Enabled = True
         Catch
@@ -100,9 +100,9 @@ Partial Public Class player
         Dim g As Graphics = CreateGraphics()
         Dim d As String = g.DpiX.ToString()
         g.Dispose()
-        Dim set_DPI As Object
-        set_DPI = CDbl(d) / 96
-        If Me.Width < 600 * set_DPI Or Me.Height < 405 * set_DPI Then
+        Dim dpiScale As Object
+        dpiScale = CDbl(d) / 96
+        If Me.Width < 600 * dpiScale Or Me.Height < 405 * dpiScale Then
             Button8.Visible = False
             Button7.Visible = False
             GroupBox1.Visible = False
@@ -127,7 +127,7 @@ Partial Public Class player
         Dim xmlStream As System.IO.Stream
         Dim re As System.IO.StreamReader
         Dim line As string
-seconfig:
+readInfo:
         Try
             Application.DoEvents()
 
@@ -452,23 +452,23 @@ end12:
             cid.Text = line
 end13:
         Catch
-            If c = 4 Then
+            If retries = 4 Then
                 If Label2.Visible = False Then
                     If MessageBox.Show("获取视频信息时出错，但可能视频可以播放，如果不影响观看可以不重试获取" & vbCrLf & "是否重试？", "", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                         Exit Try
                     Else
-                        GoTo seconfig:
+                        GoTo readInfo
                     End If
                 Else
                     If MessageBox.Show("解析视频信息出错(建议多次重试)" & vbCrLf & "是否重试？", "", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                         Exit Try
                     Else
-                        GoTo seconfig:
+                        GoTo readInfo
                     End If
                 End If
             Else
-                c += 1
-                GoTo seconfig:
+                retries += 1
+                GoTo readInfo
             End If
         Finally
             'Do Nothing

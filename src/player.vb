@@ -14,9 +14,9 @@ Partial Public Class player
   Const HTBORDER As Integer = 18
   Const WM_NCLBUTTONDOWN As Integer = &HA1
 
-  ' c counts Timer6's silent retries, goback marks that MetroForm has been stepped back, and
-  ' pagenum marks that the page menu has been built.
-  Dim c
+  ' retries counts Timer6's silent retries, goback marks that MetroForm has been stepped back,
+  ' and pagenum marks that the page menu has been built.
+  Dim retries
   Dim goback
   Dim pagenum
   Dim resizeDir As MetroForm.ResizeDirection
@@ -167,7 +167,7 @@ Partial Public Class player
     Timer1.Enabled = False
     My.Application.DoEvents()
     Try
-      Dim x As Object
+      Dim failures As Object
       Do
         ' Any exception jumps to the Catch and the Do restarts from the title step. A retry
         ' therefore rereads every field, including ones that were already filled.
@@ -194,8 +194,8 @@ Partial Public Class player
           stream.Close()
           video.Text = strResult
 lb5:
-          ' An empty aid skips every remaining field through the label chain, and the test at 238
-          ' leaves the loop. An empty cidinfo skips only the title.
+          ' An empty aid skips every remaining field through the label chain, and the test before
+          ' the page count leaves the loop. An empty cidinfo skips only the title.
           If aid.Text = "" Then
             GoTo lb17
           End If
@@ -384,10 +384,10 @@ lb11:
           allpages.Text = strResult8
           Exit Do
         Catch
-          ' x starts as Nothing, so the first four failures only count it up to 4 and loop again
-          ' silently. The fifth failure, and every one after it, asks the user, because x stays at
-          ' 4.
-          If x = 4 Then
+          ' failures starts as Nothing, so the first four failures only count it up to 4 and loop
+          ' again silently. The fifth failure, and every one after it, asks the user, because
+          ' failures stays at 4.
+          If failures = 4 Then
             ' The prompt text depends on whether Label2 is still showing. Timer3 and Timer5 hide
             ' it once a load finishes.
             If Label2.Visible = False Then
@@ -400,14 +400,14 @@ lb11:
               End If
             End If
           Else
-            x = x + 1
+            failures = failures + 1
           End If
         End Try
       Loop
     Finally
     End Try
     ' Timer5 clears cid.Text, but it can only tick once messages are pumped. No DoEvents runs
-    ' after this point, so the cid reads at 281 and 349 still see the value from before this tick.
+    ' after this point, so the 承包 pages below still read the cid from before this tick.
     Timer5.Enabled = True
     ' Each If tests a raw source code and replaces it with a display name. None of the display
     ' names equal a later code, so at most one of these branches changes from.Text. Keep raw-code
