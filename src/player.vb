@@ -174,7 +174,7 @@ Partial Public Class player
         Try
           My.Application.DoEvents()
           If cidinfo.Text = "" Then
-            GoTo lb5
+            GoTo readAuthor
           End If
           Dim stream As System.IO.Stream = System.Net.WebRequest.Create(Application.StartupPath & "\api.xml").GetResponse().GetResponseStream()
           Dim sr As New StreamReader(stream, Encoding.UTF8)
@@ -193,11 +193,11 @@ Partial Public Class player
           sr.Close()
           stream.Close()
           video.Text = strResult
-lb5:
+readAuthor:
           ' An empty aid skips every remaining field through the label chain, and the test before
           ' the page count leaves the loop. An empty cidinfo skips only the title.
           If aid.Text = "" Then
-            GoTo lb17
+            GoTo readMid
           End If
           Dim stream4 As System.IO.Stream = System.Net.WebRequest.Create(Application.StartupPath & "\api.xml").GetResponse().GetResponseStream()
           Dim sr4 As New StreamReader(stream4, Encoding.UTF8)
@@ -212,9 +212,9 @@ lb5:
           sr4.Close()
           stream4.Close()
           upzhu.Text = strResult4
-lb17:
+readMid:
           If aid.Text = "" Then
-            GoTo lb18
+            GoTo readDescription
           End If
           Dim stream42 As System.IO.Stream = System.Net.WebRequest.Create(Application.StartupPath & "\api.xml").GetResponse().GetResponseStream()
           Dim sr42 As New StreamReader(stream42, Encoding.UTF8)
@@ -229,9 +229,9 @@ lb17:
           sr42.Close()
           stream42.Close()
           upmid.Text = strResult42
-lb18:
+readDescription:
           If aid.Text = "" Then
-            GoTo lb111
+            GoTo readPlay
           End If
           Dim stream37 As System.IO.Stream = System.Net.WebRequest.Create(Application.StartupPath & "\api.xml").GetResponse().GetResponseStream()
           Dim sr37 As New StreamReader(stream37, Encoding.UTF8)
@@ -246,9 +246,9 @@ lb18:
           sr37.Close()
           stream37.Close()
           jieshao.Text = strResult37
-lb111:
+readPlay:
           If aid.Text = "" Then
-            GoTo lb112
+            GoTo readCoins
           End If
           Dim stream47 As System.IO.Stream = System.Net.WebRequest.Create(Application.StartupPath & "\api.xml").GetResponse().GetResponseStream()
           Dim sr47 As New StreamReader(stream47, Encoding.UTF8)
@@ -263,9 +263,9 @@ lb111:
           sr47.Close()
           stream47.Close()
           playshu.Text = strResult47
-lb112:
+readCoins:
           If aid.Text = "" Then
-            GoTo lb113
+            GoTo readFavorites
           End If
           Dim stream41 As System.IO.Stream = System.Net.WebRequest.Create(Application.StartupPath & "\api.xml").GetResponse().GetResponseStream()
           Dim sr41 As New StreamReader(stream41, Encoding.UTF8)
@@ -280,9 +280,9 @@ lb112:
           sr41.Close()
           stream41.Close()
           coin.Text = strResult41
-lb113:
+readFavorites:
           If aid.Text = "" Then
-            GoTo lb6
+            GoTo readCreatedAt
           End If
           Dim stream1 As System.IO.Stream = System.Net.WebRequest.Create(Application.StartupPath & "\api.xml").GetResponse().GetResponseStream()
           Dim sr1 As New StreamReader(stream1, Encoding.UTF8)
@@ -297,9 +297,9 @@ lb113:
           sr1.Close()
           stream1.Close()
           shoucang.Text = strResult1
-lb6:
+readCreatedAt:
           If aid.Text = "" Then
-            GoTo lb7
+            GoTo readTag
           End If
           Dim stream2 As System.IO.Stream = System.Net.WebRequest.Create(Application.StartupPath & "\api.xml").GetResponse().GetResponseStream()
           Dim sr2 As New StreamReader(stream2, Encoding.UTF8)
@@ -314,9 +314,9 @@ lb6:
           sr2.Close()
           stream2.Close()
           fabu.Text = strResult2
-lb7:
+readTag:
           If aid.Text = "" Then
-            GoTo lb9
+            GoTo readFrom
           End If
           Dim stream6 As System.IO.Stream = System.Net.WebRequest.Create(Application.StartupPath & "\api.xml").GetResponse().GetResponseStream()
           Dim sr6 As New StreamReader(stream6, Encoding.UTF8)
@@ -331,9 +331,9 @@ lb7:
           sr6.Close()
           stream6.Close()
           tag.Text = strResult6
-lb9:
+readFrom:
           If aid.Text = "" Then
-            GoTo lb10
+            GoTo readTypename
           End If
           Dim stream7 As System.IO.Stream = System.Net.WebRequest.Create(Application.StartupPath & "\api.xml").GetResponse().GetResponseStream()
           Dim sr7 As New StreamReader(stream7, Encoding.UTF8)
@@ -348,9 +348,9 @@ lb9:
           sr7.Close()
           stream7.Close()
           from.Text = strResult7
-lb10:
+readTypename:
           If aid.Text = "" Then
-            GoTo lb11
+            GoTo readPages
           End If
           Dim stream77 As System.IO.Stream = System.Net.WebRequest.Create(Application.StartupPath & "\api.xml").GetResponse().GetResponseStream()
           Dim sr77 As New StreamReader(stream77, Encoding.UTF8)
@@ -365,7 +365,7 @@ lb10:
           sr77.Close()
           stream77.Close()
           fenlei.Text = strResult77
-lb11:
+readPages:
           If aid.Text = "" Then
             Exit Do
           End If
